@@ -1,0 +1,4 @@
+Partial Class frmAnalise
+    Inherits System.Windows.Forms.Form
+
+End Class

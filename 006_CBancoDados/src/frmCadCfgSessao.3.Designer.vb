@@ -1,0 +1,59 @@
+Partial Class frmCadCfgSessao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTempoLimiteRC1 As System.Windows.Forms.TextBox
+    Friend WithEvents chkbTempoLimiteRespCons1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbOperandum1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbCrono1 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlCustoResp1 As System.Windows.Forms.Panel
+    Friend WithEvents txtCusto1 As System.Windows.Forms.TextBox
+    Friend WithEvents pnlLimitedHold1 As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtLH1 As System.Windows.Forms.TextBox
+    Friend WithEvents chkbLH1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents txtInstrucao1 As System.Windows.Forms.TextBox
+    Friend WithEvents btnFonteInstrucao1 As System.Windows.Forms.Button
+    Friend WithEvents btnCorFundoInstrucao1 As System.Windows.Forms.Button
+    Friend WithEvents pnlDuracao As System.Windows.Forms.Panel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents rbtnProgComp As System.Windows.Forms.RadioButton
+    Friend WithEvents chkbTandem1 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlELOIniTand1 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnGerarListaTandemIni1 As System.Windows.Forms.Button
+    Friend WithEvents cbProgEloIniTandem1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtValorProgFixoELOIniTand1 As System.Windows.Forms.TextBox
+    Friend WithEvents chkbTempoDur As System.Windows.Forms.CheckBox
+    Friend WithEvents lblOUdur As System.Windows.Forms.Label
+    Friend WithEvents chkbDurReforco As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlDurtempo As System.Windows.Forms.Panel
+    Friend WithEvents lblmin As System.Windows.Forms.Label
+    Friend WithEvents txtDurTempo As System.Windows.Forms.TextBox
+    Friend WithEvents pnlDurReforco As System.Windows.Forms.Panel
+    Friend WithEvents txtDurReforco As System.Windows.Forms.TextBox
+    Friend WithEvents chkbCusto1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbInstrucao1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbImagemRC1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnListaImagens1 As System.Windows.Forms.Button
+    Friend WithEvents lblResTipoProg As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lblResDuracaoTempo As System.Windows.Forms.Label
+    Friend WithEvents lblinforesduracao As System.Windows.Forms.Label
+    Friend WithEvents lblResTitulo As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents pnlFim As System.Windows.Forms.Panel
+    Friend WithEvents btnCadSessao As System.Windows.Forms.Button
+    Friend WithEvents pnlTabpgProg2 As System.Windows.Forms.Panel
+    Friend WithEvents chkbTandem2 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlELOIniTand2 As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents btnGerarListaTandemIni2 As System.Windows.Forms.Button
+    Friend WithEvents cbProgEloIniTandem2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtValorProgFixoELOIniTand2 As System.Windows.Forms.TextBox
+    Friend WithEvents pnlLimitedHold2 As System.Windows.Forms.Panel
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmCadCfgSessao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtLH2 As System.Windows.Forms.TextBox
+    Friend WithEvents chkbLH2 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlDRH2 As System.Windows.Forms.Panel
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtDRHTempo2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtDRHNresp2 As System.Windows.Forms.TextBox
+    Friend WithEvents rbtnDRH2 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlListaValoresVar2 As System.Windows.Forms.Panel
+    Friend WithEvents btnGeraListaVar2 As System.Windows.Forms.Button
+    Friend WithEvents pnlFixo2 As System.Windows.Forms.Panel
+    Friend WithEvents lblSegFixo2 As System.Windows.Forms.Label
+    Friend WithEvents txtValorFixo2 As System.Windows.Forms.TextBox
+    Friend WithEvents rbtnDRL2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnVR2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnVI2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnVT2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnFT2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnFI2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnFR2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnExtincao2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnCRF2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents chkbInstrucao2 As System.Windows.Forms.CheckBox
+    Friend WithEvents txtInstrucao2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnFonteInstrucao2 As System.Windows.Forms.Button
+    Friend WithEvents btnCorFundoInstrucao2 As System.Windows.Forms.Button
+    Friend WithEvents pnlCustoResp2 As System.Windows.Forms.Panel
+    Friend WithEvents chkbCusto2 As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCusto2 As System.Windows.Forms.TextBox
+    Friend WithEvents pnlRespConsumacao2 As System.Windows.Forms.Panel
+    Friend WithEvents btnListaImagens2 As System.Windows.Forms.Button
+    Friend WithEvents chkbImagemRC2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtTempoLimiteRC2 As System.Windows.Forms.TextBox
+    Friend WithEvents chkbTempoLimiteRespCons2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbOperandum2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbCrono2 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlPonto2 As System.Windows.Forms.Panel
+    Friend WithEvents grpbValorPontos2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblInfotipoPontos2 As System.Windows.Forms.Label
+    Friend WithEvents txtIncrementoPontos2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents rbtnMonetario2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnPontos2 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnFontePonto2 As System.Windows.Forms.Button
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+End Class
