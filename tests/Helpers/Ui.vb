@@ -1,0 +1,51 @@
+Imports System.Reflection
+Imports System.Threading
+
+' Drives forms as a user would, without hanging: every message box shown while an action runs is
+' recorded ("title: text") and answered, and every other form that opens is handed to the test.
+Public Module Ui
+
+    Public ReadOnly Mensagens As New List(Of String)
+
+    ' Runs action; onForm gets each new form once (a modal dialog waits until onForm closes it);
+    ' a message box is answered with the button whose text is resposta, else its first button.
+    Public Sub Run(action As Action, Optional onForm As Action(Of Form) = Nothing, Optional resposta As String = Nothing)
+        Dim vistos As New HashSet(Of Form)
+        For Each f As Form In Application.OpenForms : vistos.Add(f) : Next
+        Dim t As New Windows.Forms.Timer With {.Interval = 30}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If vistos.Contains(f) OrElse Not f.Visible Then Continue For
+                                   vistos.Add(f)
+                                   If f.GetType().FullName.EndsWith("MessageBoxForm") Then
+                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                                       Mensagens.Add(f.Text & ": " & Convert.ToString(texto))
+                                       Dim botoes = f.Controls.OfType(Of Button)().ToList()
+                                       Dim b = botoes.FirstOrDefault(Function(x) x.Text = resposta)
+                                       If b Is Nothing Then b = botoes.First()
+                                       b.PerformClick()
+                                   ElseIf onForm IsNot Nothing Then
+                                       onForm(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' Lets pending window messages and timer ticks run for ms milliseconds.
+    Public Sub Espera(ms As Integer, Optional ate As Func(Of Boolean) = Nothing)
+        Dim fim = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < fim
+            If ate IsNot Nothing AndAlso ate() Then Exit Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+End Module
