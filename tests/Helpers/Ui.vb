@@ -14,10 +14,14 @@ Public Module Ui
         For Each f As Form In Application.OpenForms : vistos.Add(f) : Next
         Dim t As New Windows.Forms.Timer With {.Interval = 30}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                               Dim abertos = Application.OpenForms.Cast(Of Form).ToList()
+                               ' A form is handed on only when no message box is open (its Load may still be running).
+                               Dim caixas = abertos.Where(Function(x) x.GetType().FullName.EndsWith("MessageBoxForm")).ToList()
+                               If caixas.Count > 0 Then abertos = caixas
+                               For Each f As Form In abertos
                                    If vistos.Contains(f) OrElse Not f.Visible Then Continue For
                                    vistos.Add(f)
-                                   If f.GetType().FullName.EndsWith("MessageBoxForm") Then
+                                   If caixas.Count > 0 Then
                                        Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
                                        Mensagens.Add(f.Text & ": " & Convert.ToString(texto))
                                        Dim botoes = f.Controls.OfType(Of Button)().ToList()
