@@ -166,8 +166,8 @@ Namespace Dll_RecuperaSenha
                 'Smtp Gmail
                 smtp.Credentials = New System.Net.NetworkCredential("remetente@mail.example", "SENHA_SMTP")
                 smtp.EnableSsl = True
-                smtp.Host = "smtp.gmail.com"
-                smtp.Port = 587
+                smtp.Host = My.Settings.SmtpHost
+                smtp.Port = My.Settings.SmtpPort
 
                 smtp.Send(mensagem)
                 MsgBox("Mensagem enviada com sucesso!" & vbNewLine & "Veja em: " & strEmailUser, MsgBoxStyle.Information, "Senha Enviada")
