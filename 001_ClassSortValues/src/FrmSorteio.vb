@@ -136,6 +136,7 @@ Public Class FrmSorteio
             ' The total is checked again. On a mismatch the whole calculation is rerun through the
             ' Calcular button, which draws a fresh set.
             If intSoma = intMedio * intNvalues Then
+                lstboxValores.Items.Clear()
                 For Me.i = 0 To intNvalues - 1
                     lstboxValores.Items.Add(intArr(i))
                 Next
