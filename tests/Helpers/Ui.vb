@@ -7,8 +7,9 @@ Public Module Ui
 
     Public ReadOnly Mensagens As New List(Of String)
 
-    ' Runs action; onForm gets each new form once (a modal dialog waits until onForm closes it);
-    ' a message box is answered with the button whose text is resposta, else its first button.
+    ' Runs action; onForm gets each new form once (a modal dialog waits until onForm closes it), posted
+    ' to the form so that message boxes it opens are answered too; a message box is answered with the
+    ' button whose text is resposta, else its first button.
     Public Sub Run(action As Action, Optional onForm As Action(Of Form) = Nothing, Optional resposta As String = Nothing)
         Dim vistos As New HashSet(Of Form)
         For Each f As Form In Application.OpenForms : vistos.Add(f) : Next
@@ -29,7 +30,8 @@ Public Module Ui
                                        If b Is Nothing Then b = botoes.First()
                                        b.PerformClick()
                                    ElseIf onForm IsNot Nothing Then
-                                       onForm(f)
+                                       Dim frm = f
+                                       f.BeginInvoke(Sub() onForm(frm))
                                    End If
                                Next
                            End Sub
@@ -41,6 +43,11 @@ Public Module Ui
             t.Dispose()
         End Try
     End Sub
+
+    ' The control of form f with this name, wherever it sits.
+    Public Function Ctl(Of T As Control)(f As Control, nome As String) As T
+        Return DirectCast(f.Controls.Find(nome, True)(0), T)
+    End Function
 
     ' Lets pending window messages and timer ticks run for ms milliseconds.
     Public Sub Espera(ms As Integer, Optional ate As Func(Of Boolean) = Nothing)

@@ -146,7 +146,7 @@ Public Class CBusca
                     txtDetalhe = "Título: " & resultado(1).ToString() & vbNewLine & _
                                     "Agencia Financiadora: " & resultado(2).ToString() & vbNewLine & _
                                     "Descrição: " & resultado(3).ToString() & vbNewLine & _
-                                    "Data do Cadastro: " & resultado(6).ToString()
+                                    "Data do Cadastro: " & resultado(4).ToString()
                 End If
             End If
             'Desativar comando

@@ -628,7 +628,9 @@ Public Class CProjeto
             DELETACfgProg(id)
             DELETASeqComp(id)
             DELETADados(id)
-            DELETAInstrucaoIni(id)
+            Dim objSessao As New Dll_RepeatSessao.CRepeatSessao
+            objSessao.BuscaRepeteSessao(id)
+            DELETAInstrucaoIni(objSessao.InstrucaoInicial)
             DELETACfgSessao(id)
         Catch ex As Exception
             MsgBox("Erro " & vbCrLf & ex.ToString, vbOKOnly + vbCritical, "Erro")
@@ -756,7 +758,7 @@ Public Class CProjeto
         objConnection.ConnectionString = strConn
         Dim objCommand As OleDbCommand = objConnection.CreateCommand()
         Try
-            strSql = "DELETE * FROM table_cfgprog WHERE idcfgSessao_cfgprog = @idcfgsessao"
+            strSql = "DELETE * FROM table_seqcomp WHERE idcfgsessao_seqcomp = @idcfgsessao"
             objCommand.Parameters.AddWithValue("@idcfgSessao", idcfgSessao)
             objCommand.CommandText = strSql
             objConnection.Open()
