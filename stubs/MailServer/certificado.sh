@@ -11,4 +11,7 @@ if [ ! -f bin/localhost.pfx ]; then
   openssl pkcs12 -export -in bin/localhost.crt -inkey bin/localhost.key -out bin/localhost.pfx -passout pass: \
     -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1
 fi
+# Mono's BTLS store names a certificate by its subject's hash, so cert-sync would add this one and then remove
+# an older "localhost" one under the same file name: drop the older first.
+rm -f "$HOME/.config/.mono/new-certs/Trust/$(openssl x509 -in bin/localhost.crt -noout -hash)".*
 cert-sync --user bin/localhost.crt >/dev/null
