@@ -354,6 +354,7 @@ Public Class frmPrincipal
         objSessao.IDCfgSessao = intIdCfgSessao              'Passa o ID da nova sessão
         objSessao.IDExperimentador = objLogin.IDNum         'ID do experimentador
         objSessao.IniciaSessao()                            'INICIA a sessão
+        RaiseEvent FimSessao()                              'A árvore mostra a sessão feita
     End Sub
     Private Sub btnDelProjeto_Click(sender As Object, e As EventArgs) Handles btnDelProjeto.Click
         Try

@@ -97,7 +97,9 @@ Public Class CTimeControle
 
     'VT
     Public objVT As New CTimerRespIndpReinf_VT
-    Private intVT As Integer
+    ' Session ms from which the current VT value is measured: 0 unless the caller sets it, as for
+    ' a VT that starts with a later component.
+    Public intVT As Integer
 
 
 #End Region
@@ -349,8 +351,8 @@ Public Class CTimeControle
         End Get
         Set(value As Boolean)
             If value Then
-                ' The start is taken as the raw chronometer value from the last tick.
-                intTOtrocaRef_ini = objChronos.TimeTotalSessaoMls
+                ' The start is the session time of the last tick, as the check that ends it uses.
+                intTOtrocaRef_ini = intTotalSessaoMls
             End If
             blnTimeOutTrocaRef = value
         End Set
@@ -376,17 +378,15 @@ Public Class CTimeControle
             Pause_RC = blnPauseRC
         End Get
         Set(value As Boolean)
-            ' Setting False is what freezes the clock: it stores the raw elapsed ms in PauseRCON
-            ' and stops the timer. True only records the flag. Resuming goes through Pause_RC_OFF.
+            ' Setting False is what freezes the clock: it stores the raw elapsed ms in PauseRCON,
+            ' and the ticks hold the count there while still checking the RC time limit. True
+            ' only records the flag. Resuming goes through Pause_RC_OFF.
             If value = False Then
                 'Atualiza a variável do cronômetro geral
                 FinishSes = objChronos.TempoAtualSistema
                 objChronos.SetTimer(StartSes, FinishSes, PauseSes)
 
                 PauseRCON = objChronos.TimeTotalSessaoMls
-
-                'Pausa o cronômetro da sessão
-                objTimer.Enabled = False
             End If
 
             blnPauseRC = value
@@ -506,9 +506,10 @@ Public Class CTimeControle
         objChronos.SetTimer(StartSes, FinishSes, PauseSes)
 
         'TEMPO DO CRONOMETRO NO MOMENTO SEM INTERFERENCIAS COM PAUSE DO CRONOMETRO
-        intTotalSessaoMls = objChronos.TimeTotalSessaoMls - intPauseSes
+        intTotalSessaoMls = If(PauseRCON > 0, PauseRCON, objChronos.TimeTotalSessaoMls) - intPauseSes
         ' Raw chronometer minus accumulated pauses, for example raw 64 000 with 4 000 paused gives
-        ' 60 000. strTempo is that number as text, not a formatted clock.
+        ' 60 000; during an RC pause it stays at the value it had when the pause began. strTempo
+        ' is that number as text, not a formatted clock.
         strTempo = intTotalSessaoMls.ToString
 
         'HA ALGUM EVENTO PARA SER ATENDIDO?###################
@@ -541,16 +542,17 @@ Public Class CTimeControle
         If blnAguardaEvento = False Then
             '8-VERIFICACAO RC -CONSUMACAO--------------------------
             '------------------------------------------------------
-            If PauseRCON = 0 Then 'verifica se não está com pause=on
+            If PauseRCON = 0 Or blnRC Then 'verifica se não está com pause=on
 
 
-                ' Checked only while not paused. RC does not test blnEvento, so it can fire with
-                ' an event pending; it sets blnEvento, which then blocks FT and VT on the same
-                ' tick.
-                If (blnRC = True) And (intTotalSessaoMls - intRCMls >= intRC) Then
+                ' Checked while not paused, and while a pause waits for the RC limit, on the raw
+                ' chronometer as intRCMls is; the pause ends with it. RC does not test blnEvento,
+                ' so it can fire with an event pending; it sets blnEvento, which then blocks FT
+                ' and VT on the same tick.
+                If (blnRC = True) And (objChronos.TimeTotalSessaoMls - intRCMls >= intRC) Then
 
                     blnRC = False
-                    If blnPauseRC = True Then
+                    If blnPauseRC = False Then
                         Pause_RC_OFF = True  'desativa a pausa para TCs
                     End If
 
@@ -655,7 +657,6 @@ Public Class CTimeControle
             '------------------------------------------------------
             If intTotalSessaoMls >= intDurSessao And blnDurTime = True And PauseRCON = 0 Then
                 'Verifica se não é o caso de levar a contagem até o final (carryover) ou não (se não leva, ocorra o tempo esgotado ou uma consumação
-                blnAguardaEvento = True
 
                 'so vejo se há evento para atender se houver tempo para isso.
 
@@ -668,9 +669,8 @@ Public Class CTimeControle
                     ' was.
                     blnEnableSessao = False
 
-                    ' Raised only on the tick that first reaches the duration with no pending
-                    ' event. blnAguardaEvento, set just before, is never cleared in this class, so
-                    ' later ticks only update the clock and this method will not raise FimSessao.
+                    ' Raised on the first tick at or past the duration with no pending event:
+                    ' with one pending, the session ends once the caller clears Evento.
                     RaiseEvent FimSessao(intTotalSessaoMls)
 
                 End If

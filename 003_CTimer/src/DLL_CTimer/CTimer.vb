@@ -138,8 +138,8 @@ Public Class CTimer
     End Function
 
     Public Function TempoAtualSistema() As TimeSpan
-        ' This is the time since local midnight, without the date.
-        Return Now.TimeOfDay
+        ' The time since year 1, date included, so a session that crosses midnight goes on.
+        Return New TimeSpan(Now.Ticks)
     End Function
 
     Public Function Zero() As TimeSpan
