@@ -329,7 +329,7 @@ Public Class frmPrincipal
         Try
             objRepeatSessao.NomeExperimentador = objLogin.Nome
             objRepeatSessao.IDExperimentador = objLogin.IDNum
-            objRepeatSessao.NickParticipante = Me.lblNomePart.Text
+            objRepeatSessao.NickParticipante = objParticipante.Nick
             objRepeatSessao.IDParticipante = intIDParticipante
             objRepeatSessao.RepetirSessao = True
             Me.intIdCfgSessao = objParticipante.ListaSessoesRealizadas.GetKey(Me.lstHistorico.SelectedIndex)
@@ -544,7 +544,7 @@ Public Class frmPrincipal
         Try
             objRepeatSessao.NomeExperimentador = objLogin.Nome
             objRepeatSessao.IDExperimentador = objLogin.IDNum
-            objRepeatSessao.NickParticipante = Me.lblNomePart.Text
+            objRepeatSessao.NickParticipante = objParticipante.Nick
             objRepeatSessao.IDParticipante = intIDParticipante
             objRepeatSessao.RepetirSessao = False
             'pega o ID da sessão seleciona (select na tabela)

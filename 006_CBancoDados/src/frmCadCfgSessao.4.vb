@@ -223,7 +223,7 @@ Partial Public Class frmCadCfgSessao
         AtualizaResumo()
     End Sub
 
-    Private Sub frmCadCfgSessao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmCadCfgSessao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ResetForm()
         lblInfoExperimentador.Text = strNomeExp
         lblInfoParticipante.Text = strNickPart
@@ -412,14 +412,10 @@ Partial Public Class frmCadCfgSessao
     End Sub
 
     Private Sub chkbCrono1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkbCrono1.CheckedChanged
-        ' Both flags follow whichever checkbox changed last. Unchecking chkbCrono1 clears
-        ' blnManteroperandum1 even while chkbOperandum1 stays checked.
         blnChrono1 = chkbCrono1.Checked
-        blnManteroperandum1 = chkbCrono1.Checked
     End Sub
     Private Sub chkbCrono2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkbCrono2.CheckedChanged
         blnChrono2 = chkbCrono2.Checked
-        blnManteroperandum2 = chkbCrono2.Checked
     End Sub
     Private Sub chkbOperandum1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkbOperandum1.CheckedChanged
         blnManteroperandum1 = chkbOperandum1.Checked

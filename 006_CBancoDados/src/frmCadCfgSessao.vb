@@ -67,11 +67,7 @@ Partial Class frmCadCfgSessao
     Friend WithEvents Label51 As System.Windows.Forms.Label
     Friend WithEvents Label50 As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' It is declared without New, so it is Nothing until the form creates the object, and any
-    ''' member call before then throws NullReferenceException.
-    ''' </summary>
-    Dim objCadCfgSessao As Dll_CadCfgSessao.CCfgSessao
+    Dim objCadCfgSessao As New Dll_CadCfgSessao.CCfgSessao
     ''' <summary>
     ''' These class-level fields start at their type defaults: 0 for Integer, False for Boolean and
     ''' Nothing for String. Calling a method on a string that was never assigned throws
@@ -200,8 +196,8 @@ Partial Class frmCadCfgSessao
     Dim blnIniciarSessao As Boolean
     ''' <summary>
     ''' Unlike the controls above, this is declared with Dim and without WithEvents. It is private,
-    ''' Handles clauses cannot name it, and it is Nothing until created. The bare ListBox type name
+    ''' Handles clauses cannot name it, and it is never placed on the form. The bare ListBox type name
     ''' relies on System.Windows.Forms being imported.
     ''' </summary>
-    Dim lstTitulos As ListBox
+    Dim lstTitulos As New ListBox
 End Class

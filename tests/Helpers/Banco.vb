@@ -4,13 +4,15 @@ Public Module Banco
 
     Public ReadOnly Arquivo As String = IO.Path.Combine(Application.StartupPath, "BDados", "DBProgrefv4.mdb")
 
-    ' A fresh database: the stand-in makes it again from the schema at the next connection.
+    ' A fresh install: no session backup left behind, and a fresh database, which the stand-in makes again
+    ' from the schema at the next connection.
     Public Sub Novo()
         Dim strEsquema As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BDados", "DBProgrefv4.sql")
         If IO.Path.ChangeExtension(Arquivo, ".sql") <> IO.Path.GetFullPath(strEsquema) Then
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(Arquivo))
             IO.File.Copy(strEsquema, IO.Path.ChangeExtension(Arquivo, ".sql"), True)
         End If
+        If IO.Directory.Exists(Application.StartupPath & "\bckupsessao") Then IO.Directory.Delete(Application.StartupPath & "\bckupsessao", True)
         IO.File.Delete(Arquivo)
         Ui.Mensagens.Clear()
     End Sub

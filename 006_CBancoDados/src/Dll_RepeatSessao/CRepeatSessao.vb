@@ -393,7 +393,7 @@ Public Class CRepeatSessao
     ''' <summary>
     ''' id is the source session whose program rows are copied. The settings written come from this
     ''' instance, so BuscaRepeteSessao is expected to have run first. Writes happen in this order:
-    ''' session settings, initial instruction, one program per row, then the component sequence.
+    ''' initial instruction, session settings, one program per row, then the component sequence.
     ''' </summary>
     Public Sub CadastraSessao(ByVal id As Integer)
         Dim objconfigSessao As New Dll_CadCfgSessao.CCfgSessao
@@ -410,15 +410,15 @@ Public Class CRepeatSessao
         ' day-first and month-first cultures.
         objconfigSessao.DataCadastro = Convert.ToDateTime("1/1/1900 00:00:00") 'Data de cadastro da sessao experimental 
         objconfigSessao.Coleta = 0 'Indica se cada ponto deve ser coletado (1) ou nao (0)
-        objconfigSessao.CadastroConfiguracaoSessao()
-        ' The instruction is written after the session settings, and only for ids above zero. The
-        ' -1 set on load is therefore skipped.
+        ' The instruction is written first, so the session settings store the new instruction's id,
+        ' and only for ids above zero. The -1 set on load is therefore skipped.
         If Me.InstrucaoInicial > 0 Then
             objconfigSessao.CorFundoInstrucaoInicial = strCorFundoInstInicial 'Cor de fundo padrao de todas as sessoes
             objconfigSessao.CorFonteInstrucaoInicial = strCorFonteInstInicial 'Cor da fonte da instrucao inicial
             objconfigSessao.TextoInstrucaoInicial = strTextoInstInicial 'Texto da instrucao inicial
             objconfigSessao.CadastroInstrucao()
         End If
+        objconfigSessao.CadastroConfiguracaoSessao()
         Dim ocon As New OleDbConnection
         ocon.ConnectionString = strConn
         Dim ocmd As OleDbCommand
