@@ -19,8 +19,6 @@ Partial Public Class SessaoTests
         IO.Directory.CreateDirectory(pasta)
         IO.File.Move(copia, pasta & "\bdtxtsessao.txt")
 
-        ' ProgRefV4 started from its folder.
-        Environment.CurrentDirectory = Application.StartupPath
         Dim principal As ProgRefV4.frmPrincipal = Nothing
         Ui.Run(Sub() principal = New ProgRefV4.frmPrincipal)
         principal.Dispose()

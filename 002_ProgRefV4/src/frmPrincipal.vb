@@ -132,7 +132,7 @@ Public Class frmPrincipal
             Me.pnlParticipante.Visible = False
             ResetForm()       'Configuração inicial da Form
             'Verifica o banco de dados, retorno de 1 possui ADM cadastrado. retorno 0 Não possui ADM cadastrado 
-            If VerificaConexao() = False Then Me.Close()         'Inicialização travada
+            If VerificaConexao() = False Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))         'Inicialização travada
         Catch Wex As Exception
             MsgBox("Erro: Inicialização do ProgRefv4." + vbNewLine +
                    "Persistindo o erro entre em contato e informe essa mensagem." + vbNewLine + Wex.ToString())
@@ -404,7 +404,7 @@ Public Class frmPrincipal
     Private Sub CadastraDadosSessao()
         Try
             ' String de conexão com o diretório local da aplicacão com senha
-            Dim strConn = "Data Source=" + System.Environment.CurrentDirectory + "\BDados\DBProgrefv4.mdb; Provider=Microsoft.ACE.OLEDB.12.0;Jet OLEDB:Database Password=<DB_PASSWORD>"
+            Dim strConn = "Data Source=" + Application.StartupPath + "\BDados\DBProgrefv4.mdb; Provider=Microsoft.ACE.OLEDB.12.0;Jet OLEDB:Database Password=<DB_PASSWORD>"
             ' Cria uma nova conexão
             Dim conn As New OleDbConnection()
             ' Define a string de conexão à nova conexão 

@@ -174,78 +174,11 @@ Partial Public Class frmAnalise
             strHtml = strHtml & "<tr><td>Valor M&aacute;ximo: </td><td class=""dados"">" & strMaxElem & "</td></tr>"
             strHtml = strHtml & "<tr><td>Valor M&iacute;nimo: </td><td class=""dados"">" & strMinElem & "</td></tr>"
             strHtml = strHtml & "<tr><td>N&uacute;mero Elementos: </td><td class=""dados"">" & strNElem & "</td></tr>"
-            strHtml = strHtml & "</table>"
-        End If
-
-        ' Added whatever the second link's code is. For codes 4, 6 and 10 the second link is
-        ' summarised more than once and its raw values are also added to the label.
+        Else
+            ' Any other second link: its heading with the values as stored.
         strHtml = strHtml & "<tr><td><strong>Programa:</strong></td><td class=""dados"">Segundo ELO Tand:" & objRepeteSessao.objProg2.ProgramaNome & "</td>    <td>&nbsp;</td></tr>" _
                 & "<tr><td class=""dados"">" & objRepeteSessao.objProg2.ProgramaAbreviatura & "(" & objRepeteSessao.objProg2.ValoresPrograma & ") </td><td>&nbsp;</td>   <td>&nbsp;</td></tr>"
         lblProg.Text = lblProg.Text & " " & objRepeteSessao.objProg2.ProgramaAbreviatura & "(" & objRepeteSessao.objProg2.ValoresPrograma & ")"
-
-
-        ' Repeats the second link's detailed breakdown without a heading row.
-        If objRepeteSessao.objProg2.Programa = 4 Or objRepeteSessao.objProg2.Programa = 6 Or objRepeteSessao.objProg2.Programa = 10 Then
-            strMaxElem = ""
-            strMinElem = ""
-            For intI = 0 To ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Count - 1
-                If ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI).ToString = "AvgValue" Then
-                    strAvg = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI).ToString = "NumElem" Then
-                    strNElem = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI).ToString = "MaxValue" Then
-                    strMaxElem = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI).ToString = "MinValue" Then
-                    strMinElem = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI).ToString = "Distribuicao" Then
-                    strDist = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(intI + 1).ToString
-                End If
-            Next intI
-            strAvg = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(1).ToString
-            strNElem = ConvStrVetor(objRepeteSessao.objProg2.ValoresPrograma).Item(3).ToString
-
-            If strDist = "1" Then
-                strDist = "Aleatório"
-            ElseIf strDist = "2" Then
-                strDist = "Distribuição Fleshler e Hoffman (1962)"
-            ElseIf strDist = "3" Then
-                strDist = "Distribuição Catania e Reynolds (1968)"
-            ElseIf strDist = "4" Then
-                strDist = "Manual"
-            End If
-
-            strHtml = strHtml & "<tr><td>Distribui&ccedil;&atilde;o:</td><td class=""dados"">" & strDist & "</td>"
-
-            strHtml = strHtml & "<td rowspan=""5""><form id=""form2"" name=""form2"" method=""post"" action="""">"
-            strHtml = strHtml & "<label> Valores: <select name=""select"" size=""4"">"
-
-            If strMaxElem = "" Then
-                intMax = 0
-                intMin = 99999999
-            End If
-
-            For intI = 0 To ConvStrVetor(objRepeteSessao.objProg2.ListaValoresPrograma).Count - 1
-                intValor = ConvStrVetor(objRepeteSessao.objProg2.ListaValoresPrograma).Item(intI)
-                ' Option values here are the 1-based position of the entry. The other value lists
-                ' use the entry itself.
-                strHtml = strHtml & "<option value=""" & intI + 1 & """>" & intValor.ToString & "</option> "
-
-                If strMaxElem = "" Then
-                    If intMax <= intValor Then intMax = intValor
-                    If intMin > intValor Then intMin = intValor
-                End If
-            Next intI
-
-            strHtml = strHtml & "</select></label></form></td></tr>"
-
-            If strMaxElem = "" Then
-                strMaxElem = intMax.ToString
-                strMinElem = intMin.ToString
-            End If
-            strHtml = strHtml & "<tr><td>Valor M&eacute;dio </td><td class=""dados"">" & strAvg & " </td></tr>"
-            strHtml = strHtml & "<tr><td>Valor M&aacute;ximo: </td><td class=""dados"">" & strMaxElem & "</td></tr>"
-            strHtml = strHtml & "<tr><td>Valor M&iacute;nimo: </td><td class=""dados"">" & strMinElem & "</td></tr><tr>"
-            strHtml = strHtml & "<td>N&uacute;mero Elementos: </td><td class=""dados"">" & strNElem & "</td></tr>"
         End If
 
         strHtml = strHtml & "</table>"

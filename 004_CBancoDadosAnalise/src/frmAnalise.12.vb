@@ -50,9 +50,8 @@ Partial Public Class frmAnalise
                     MontaTabelaComplexo(intDivisaoMinuto, blnRespConsumacao1, blnRespConsumacao2, objProg1.CustoResposta, objProg3.CustoResposta, _
                                                                      objProg1.IncCadaReforco, objProg3.IncCadaReforco, objProg1.TipoPontos, intLinha, VetorSequencia)
                 Else
-                    ' The last cbErro item is taken as the longest allowed interval, so the list
-                    ' must be non-empty and ordered. Both sides are in milliseconds.
-                    If intDivisaoMinuto > tomls(cbErro.Items(cbErro.Items.Count - 1).ToString) Then
+                    ' Both sides are in milliseconds.
+                    If intDivisaoMinuto > intDuracaoReal Then
                         MsgBox("O valor escolhido é superior ao tempo de duração da sessão.")
                         numIntervalo.Focus()
                     Else
@@ -84,21 +83,20 @@ Partial Public Class frmAnalise
 
         If dlgSalvar.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            ' Bmp is the fallback when no listed extension matches. EndsWith is case-sensitive, so
-            ' ".PNG" also falls back to Bmp.
+            ' Bmp is the fallback when no listed extension matches, in any letter case.
             Dim imageFormat As ChartImageFormat = ChartImageFormat.Bmp
 
-            If dlgSalvar.FileName.EndsWith("bmp") Then
+            If dlgSalvar.FileName.EndsWith("bmp", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Bmp
-            ElseIf dlgSalvar.FileName.EndsWith("jpg") Then
+            ElseIf dlgSalvar.FileName.EndsWith("jpg", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Jpeg
-            ElseIf dlgSalvar.FileName.EndsWith("emf") Then
+            ElseIf dlgSalvar.FileName.EndsWith("emf", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Emf
-            ElseIf dlgSalvar.FileName.EndsWith("gif") Then
+            ElseIf dlgSalvar.FileName.EndsWith("gif", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Gif
-            ElseIf dlgSalvar.FileName.EndsWith("png") Then
+            ElseIf dlgSalvar.FileName.EndsWith("png", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Png
-            ElseIf dlgSalvar.FileName.EndsWith("tif") Then
+            ElseIf dlgSalvar.FileName.EndsWith("tif", StringComparison.OrdinalIgnoreCase) Then
                 imageFormat = ChartImageFormat.Tiff
             End If
 

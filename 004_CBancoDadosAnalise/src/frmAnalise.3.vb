@@ -152,14 +152,14 @@ Partial Public Class frmAnalise
                             lblDuracao.Text = objSessao.DuracaoReforco.ToString() + "ref."
                         End If
 
-                        ' Only Case 2 can match here. This branch never sets gbComp1.Visible
-                        ' itself.
+                        ' Only Case 2 can match here.
                         Select Case objSessao.TipoPrograma
                             Case 1
                                 gbComp1.Visible = True
                                 gbComp1.Text = "Programa Simples"
                                 lblProg.Text = objSessao.ProgramaNome
                             Case 2
+                                gbComp1.Visible = True
                                 gbComp1.Text = "Programa Simples Tand"
                         End Select
 
@@ -426,21 +426,21 @@ Partial Public Class frmAnalise
 
                         If objProgComp.ReforcoTroca > 0 Then
                             intLinha = 0
-                            intContaTroca = 0
+                            intValor = 0
                             intMenorTempoTrocaCompRef = 0
 
-                            ' Keeps the smallest gap between a code 12 time and the current
-                            ' minimum. Switches at 30000, 50000 and 90000 give 30000, then 20000,
-                            ' then 90000 - 20000 = 70000, which is not smaller. The minimum ends
-                            ' at 20000. This reuses intI as scratch.
+                            ' Keeps the smallest gap between a code 12 time and the previous one
+                            ' (intValor, 0 at the start). Switches at 40000, 60000 and 70000 give
+                            ' 40000, then 20000, then 10000. This reuses intI as scratch.
                             Do Until VetorDados(intLinha, 0) = 3
-                                ' When intTo > 0, the earlier pass has already turned every code
-                                ' 12 row into 0. No 12 is found then, and the bin becomes 0.
+                                ' When intTo > 0, the earlier pass has turned the first 12 of each
+                                ' timeout pair into 0; the second, at the shifted time, is found.
                                 If VetorDados(intLinha, 0) = 12 Then
-                                    intI = VetorDados(intLinha, 1) - intMenorTempoTrocaCompRef
+                                    intI = VetorDados(intLinha, 1) - intValor
                                     If intI < intMenorTempoTrocaCompRef Or intMenorTempoTrocaCompRef = 0 Then
                                         intMenorTempoTrocaCompRef = intI
                                     End If
+                                    intValor = VetorDados(intLinha, 1)
                                 End If
 
                                 intLinha += 1
@@ -448,6 +448,7 @@ Partial Public Class frmAnalise
                             intDivisaoMinuto = intMenorTempoTrocaCompRef
                         ElseIf objProgComp.TempoTroca > 0 Then
                             intDivisaoMinuto = objProgComp.TempoTroca
+                            blnTrocaCompTempo = True
                         End If
 
                         ' Runs for every case 4 session, even when neither switch setting is
@@ -460,8 +461,6 @@ Partial Public Class frmAnalise
                                             objProg1.IncCadaReforco, objProg3.IncCadaReforco,
                                             objProg1.TipoPontos, intLinha, VetorSequencia)
 
-                        ' Both IRT views are built for this program type.
-                        MontaIRT(3)
                         MontaIRT(4)
                         MontaGrafico(4, intDuracaoReal - (intTo * intContaTroca))
 
@@ -571,17 +570,17 @@ Partial Public Class frmAnalise
 
                         If objProgComp.ReforcoTroca > 0 Then
                             intLinha = 0
-                            intContaTroca = 0
+                            intValor = 0
                             intMenorTempoTrocaCompRef = 0
 
-                            ' Same smallest-gap search as in case 4, and it finds no 12 once the
-                            ' timeout pass has blanked them.
+                            ' Same smallest-gap search as in case 4.
                             Do Until VetorDados(intLinha, 0) = 3
                                 If VetorDados(intLinha, 0) = 12 Then
-                                    intI = VetorDados(intLinha, 1) - intMenorTempoTrocaCompRef
+                                    intI = VetorDados(intLinha, 1) - intValor
                                     If intI < intMenorTempoTrocaCompRef Or intMenorTempoTrocaCompRef = 0 Then
                                         intMenorTempoTrocaCompRef = intI
                                     End If
+                                    intValor = VetorDados(intLinha, 1)
                                 End If
 
                                 intLinha += 1
@@ -590,6 +589,7 @@ Partial Public Class frmAnalise
 
                         ElseIf objProgComp.TempoTroca > 0 Then
                             intDivisaoMinuto = objProgComp.TempoTroca
+                            blnTrocaCompTempo = True
                         End If
 
                         Fatorar(intDivisaoMinuto * 1000)

@@ -154,7 +154,7 @@ Partial Public Class frmAnalise
             While intLinha < VetorCount
                 If IsNumeric(VetorDados(intLinha, 1)) Then
                     TempoInter = VetorDados(intLinha, 1)
-                    If TempoInter >= i * DivisaoMls And TempoInter < (i * DivisaoMls) + SomaTempo Then
+                    If TempoInter > i * DivisaoMls And TempoInter <= (i * DivisaoMls) + SomaTempo Then
                         Select Case CInt(VetorDados(intLinha, 0))
                             Case 4 'resposta
                                 Respostas += 1
@@ -257,11 +257,11 @@ Partial Public Class frmAnalise
             End If
 
             If Reforco <> 0 Then
-                dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(3).Value = (CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(3).Value) + Reforco).ToString
+                dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(If(RespostaConsumacao, 4, 2)).Value = (CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(If(RespostaConsumacao, 4, 2)).Value) + Reforco).ToString
             End If
 
             If ReforcoRec <> 0 Then
-                dtgridTabela.Rows(dtgridTabela.RowCount - 2).Cells(4).Value = (CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 2).Cells(4).Value) + ReforcoRec).ToString
+                dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(3).Value = (CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(3).Value) + ReforcoRec).ToString
             End If
         End If
 

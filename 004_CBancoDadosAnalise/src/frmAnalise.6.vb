@@ -73,9 +73,10 @@ Partial Public Class frmAnalise
             ' intParaControleListBox must be non-zero, because \ and Mod throw on zero.
             intQtdtempo = intTempoTrocar \ intParaControleListBox
             intDivisaoMin = intTempoTrocar Mod intParaControleListBox
-            ' A remainder below 1000 is dropped, so no partial row is added. Example: end 120500
+            ' When the components change by time, a remainder below 1000 is dropped, so no partial
+            ' row is added: the pass below truncates those times to whole seconds. Example: end 120500
             ' with interval 60000 gives 2 rows and no remainder row.
-            If intDivisaoMin < 1000 Then intDivisaoMin = 0
+            If intDivisaoMin < 1000 And objProgComp.TempoTroca > 0 Then intDivisaoMin = 0
 
             ' Rewrites VetorDados in place. Every later table, and the end time read on a later
             ' call, sees these truncated times.
@@ -205,13 +206,13 @@ Partial Public Class frmAnalise
                         If blnTrocaComponente Then
                             ' When a switch fell inside this interval, the row is labelled with
                             ' the component that was active before the latest switch.
-                            If CInt(VetorSequencia(intControleTroca - 1)) = 1 Then strResp = "1" Else : strResp = "2"
+                            If CInt(VetorSequencia(intControleTroca - 1)) = 1 Then strResp = "1" Else strResp = "2"
                             blnTrocaComponente = False
                         Else
-                            If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else : strResp = "2"
+                            If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else strResp = "2"
                         End If
                     Else
-                        If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else : strResp = "2"
+                        If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else strResp = "2"
                     End If
                 Else
                     ' strResp is not cleared between rows, so an interval with no events keeps the
@@ -321,9 +322,9 @@ Partial Public Class frmAnalise
             strTotalCusto = douTotalCusto.ToString
             If blnTipoPOntos Then strTotalPontos = Format(douTotalPontos, "c") Else strTotalPontos = douTotalPontos
             If blnTrocaCompTempo Then
-                ' The partial row reads VetorSequencia after every switch has been counted, so the
-                ' array must hold that final index.
-                If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else : strResp = "2"
+                ' The partial row reads VetorSequencia after every switch and the end marker, which
+                ' falls in this row, have been counted: the component at the end is the one before.
+                If CInt(VetorSequencia(intControleTroca - 1)) = 1 Then strResp = "1" Else strResp = "2"
             Else
                 If blnTeve1 And blnTeve2 Then strResp = "1 e 2" Else If blnTeve1 Then strResp = "1" Else If blnTeve2 Then strResp = "2"
             End If
@@ -436,6 +437,7 @@ Partial Public Class frmAnalise
                     End If
                 Case 5 'COMPONENTE COM REFORÇO
                     intControleArrayprogama2 += 1
+                    intControleArray += 1
                     intControleArrayprogama3 += 1
                     If CInt(VetorSequencia(intControleTroca)) = 1 Then
                         blnPossuiR = True
@@ -496,7 +498,7 @@ Partial Public Class frmAnalise
                     intTempoTroca = VetorDados(intLinha, 1)
                     strTotalCusto = douTotalCusto.ToString
                     If blnTipoPOntos Then strTotalPontos = Format(douTotalPontos, "c") Else strTotalPontos = douTotalPontos
-                    If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else : strResp = "2"
+                    If CInt(VetorSequencia(intControleTroca)) = 1 Then strResp = "1" Else strResp = "2"
                     strComuns = {FormataTempo(intTempoTroca), intControleArrayprogama2, intControleArray, intContaitemVartarget,
                                  intControleArrayprogama3, strTotalCusto, strTotalPontos, strResp}
                     dtgridTabela.Rows.Add(strComuns)

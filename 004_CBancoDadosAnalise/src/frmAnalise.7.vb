@@ -560,22 +560,22 @@ Partial Public Class frmAnalise
     '----------------------------------------------------------------------------------------------------------------
     Private Sub btnExpTxtTable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpTxtTable.Click
         Dim objexp As New frmExp
-        ' Each export passes its own grid, with a suffix on Name that marks which table it is.
-        objexp.Name = Me.Text & "[table]"
+        ' Each export passes its own grid, with a suffix on the suggested file name that marks which table it is.
+        objexp.txtName.Text = Me.Text & "[table]"
         objexp.DataGrid = dtgridTabela
         objexp.ShowDialog()
     End Sub
     Private Sub btnExpTxtIRT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpTxtIRT.Click
 
         Dim objexp As New frmExp
-        objexp.Name = Me.Text & "[IRT]"
+        objexp.txtName.Text = Me.Text & "[IRT]"
         objexp.DataGrid = dtgridIRT
         objexp.ShowDialog()
     End Sub
     Private Sub btnExpTxtIRI_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpTxtIRI.Click
 
         Dim objexp As New frmExp
-        objexp.Name = Me.Text & "[IRI]"
+        objexp.txtName.Text = Me.Text & "[IRI]"
         objexp.DataGrid = dtgridIRI
         objexp.ShowDialog()
     End Sub

@@ -64,8 +64,8 @@ Partial Public Class frmAnalise
 
         strHtml &= "<td>T&iacute;tulo da Sess&atilde;o: </td> <td class=""dados"">" & objRepeteSessao.Titulo & "</td>"
         strHtml &= "<td>&nbsp;</td></tr><tr><td>Data Cadastro: </td><td><span class=""dados"">" & objRepeteSessao.DataCadastroSessao.ToShortDateString & "</span></td>"
-        strHtml &= "<td>&nbsp;</td></tr><tr><td>Experimentador:</td><td><span class=""dados"">" & strNomeExp & "</span></td>"
-        strHtml &= "<td>&nbsp;</td></tr><tr><td>Participante:</td><td><span class=""dados"">" & strNickPart & "</span></td>"
+        strHtml &= "<td>&nbsp;</td></tr><tr><td>Experimentador:</td><td><span class=""dados"">" & objRepeteSessao.NomeExperimentador & "</span></td>"
+        strHtml &= "<td>&nbsp;</td></tr><tr><td>Participante:</td><td><span class=""dados"">" & objRepeteSessao.NomeParticipante & "</span></td>"
         strHtml &= "<td>&nbsp;</td></tr><tr><td>&nbsp;</td><td>&nbsp;</td><td>&nbsp;</td></tr><tr><td>Dura&ccedil;&atilde;o:</td>"
         strHtml &= "<td>&nbsp;</td><td>&nbsp;</td></tr><tr><td>Tempo:</td><td class=""dados"">" & objRepeteSessao.DuracaoTempo.ToString & "&nbsp;min. </td><td>&nbsp;</td></tr><tr><td>Refor&ccedil;o:</td>"
         strHtml &= "<td class=""dados"">" & objRepeteSessao.DuracaoReforco.ToString & " </td><td>&nbsp;</td></tr><tr>"

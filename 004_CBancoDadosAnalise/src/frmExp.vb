@@ -152,7 +152,7 @@ Public Class frmExp
                     If mycol.Index <> dtTabela.Columns.Count - 1 Then
                         strDados = strDados & mycol.HeaderText & strDelimitador
                     ElseIf mycol.Index = dtTabela.Columns.Count - 1 Then
-                        txtArquivo.WriteLine(strDados)
+                        txtArquivo.WriteLine(strDados & mycol.HeaderText)
                         strDados = ""
                         txtArquivo.Flush()
                     End If
@@ -170,7 +170,7 @@ Public Class frmExp
                             End If
 
                         ElseIf myrow.Cells(mycol.Index).ColumnIndex = dtTabela.Columns.Count - 1 Then
-                            txtArquivo.WriteLine(strDados)
+                            txtArquivo.WriteLine(strDados & myrow.Cells(mycol.Index).Value)
                             strDados = ""
                             txtArquivo.Flush()
                         End If

@@ -87,7 +87,7 @@ Public Class frmAtualizaBD
         lstProjImporta.Clear()
         lstCadCfgSessao.Clear()
 
-        Dim strFileDestino As String = Application.StartupPath + "\BDados\DBprogrefv4.mdb"
+        Dim strFileDestino As String = Application.StartupPath + "\BDados\DBProgrefv4.mdb"
 
         chkListAtualizar.Items.Clear()
         chkListProjImport.Items.Clear()
@@ -389,7 +389,7 @@ Public Class frmAtualizaBD
 
             ' The origin user is copied only when the logged-in user is not permission 1.
             If Not Permissao = 1 Then
-                AtualizaUser(intIDProjDestino)
+                AtualizaUser(IDProj)
             End If
 
             Dim lstGrupo As New ArrayList
@@ -522,9 +522,9 @@ Public Class frmAtualizaBD
             drInstOrigem = cmdInstOrigem.ExecuteReader
 
 
-            ' Only the first row of table_instrucao is read, so lstInstrucaoIniAdd holds at most
-            ' one pair.
-            If drInstOrigem.Read Then
+            ' Every row of table_instrucao is read, so lstInstrucaoIniAdd holds one pair per
+            ' origin instruction.
+            Do While drInstOrigem.Read
 
                 lstInstrucaoIniAdd.Add(drInstOrigem.GetInt32(0))
 
@@ -542,7 +542,7 @@ Public Class frmAtualizaBD
 
                 lstInstrucaoIniAdd.Add(intID)
 
-            End If
+            Loop
 
             ClasseCfgSessao = Nothing
             cmdInstOrigem = Nothing
@@ -687,13 +687,13 @@ Public Class frmAtualizaBD
             If drUserOrigem.Read() Then
 
                 'Verifica se o Usuario já esta cadastrado no BD. se não estiver é carregado
-                If Not ClsUser.BuscaUser(drUserOrigem.GetString(2), drUserOrigem.GetString(5), drUserOrigem.GetString(6), drUserOrigem.GetInt32(7)) Then
+                If Not ClsUser.BuscaUser(drUserOrigem.GetString(2), drUserOrigem.GetString(5), drUserOrigem.GetString(6), drUserOrigem.GetInt32(8)) Then
                     ClsUser.Nome = drUserOrigem.GetString(2)
                     ClsUser.Email = drUserOrigem.GetString(3)
                     ClsUser.Telefone = drUserOrigem.GetString(4)
                     ClsUser.Usuario = drUserOrigem.GetString(5)
                     ClsUser.Senha = drUserOrigem.GetString(6)
-                    ClsUser.PermissaoAcesso = drUserOrigem.GetInt32(7)
+                    ClsUser.PermissaoAcesso = drUserOrigem.GetInt32(8)
 
                     ClsUser.CadastroUser()
 
@@ -890,7 +890,7 @@ Public Class frmAtualizaBD
 
                 ' The program row is inserted only when BuscaCfgProg returns a negative value. A
                 ' NULL values column is compared as "".
-                intID = ClasseCfgSessao.BuscaCfgProg(drCfgProgOrigem.GetInt32(1), drCfgProgOrigem.GetInt32(2), _
+                intID = ClasseCfgSessao.BuscaCfgProg(idCfgDestino, drCfgProgOrigem.GetInt32(2), _
                                                  drCfgProgOrigem.GetInt32(3), strValoresBusca)
 
                 If intID < 0 Then
@@ -1191,7 +1191,7 @@ Public Class frmAtualizaBD
             drProjOrigem.Close()
 
             If Not Permissao = 1 Then
-                AtualizaUser(intIDProjDestino)
+                AtualizaUser(IDProj)
             End If
 
             Dim lstGrupo As New ArrayList

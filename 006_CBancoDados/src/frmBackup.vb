@@ -103,7 +103,7 @@ Public Class frmBackup
         Dim strArquivoOriginal, strDirNewCopiaBackUp, strDirBackUp As String
         ' Must match the path used by the restore, or a restored copy would not replace the file
         ' that is backed up.
-        strArquivoOriginal = Application.StartupPath & "\BDados\DBprogrefv4.mdb"
+        strArquivoOriginal = Application.StartupPath & "\BDados\DBProgrefv4.mdb"
         'Diretório destino
         strDirBackUp = txtDirBackUp.Text
 
@@ -166,7 +166,7 @@ Public Class frmBackup
         Dim strArquivoFileName, strArqOriginal As String
         Dim ofdArquivoBD As New OpenFileDialog()
 
-        strArqOriginal = Application.StartupPath & "\BDados\DBprogrefv4.mdb"
+        strArqOriginal = Application.StartupPath & "\BDados\DBProgrefv4.mdb"
 
         Dim xUser As New CBancoDados.Dll_User.CUser
 
@@ -220,7 +220,7 @@ Public Class frmBackup
 
     Private Sub frmBackup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'ALT+CTRL+R
-        If e.Alt And e.Control And e.KeyValue = Keys.R Then
+        If e.Alt And e.Control And e.KeyCode = Keys.R Then
             e.Handled = False
             ' Toggles, so pressing the combination again disables the restore button.
             btnRestaurarBackUp.Enabled = Not btnRestaurarBackUp.Enabled

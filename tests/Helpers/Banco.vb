@@ -13,6 +13,9 @@ Public Module Banco
             IO.File.Copy(strEsquema, IO.Path.ChangeExtension(Arquivo, ".sql"), True)
         End If
         If IO.Directory.Exists(Application.StartupPath & "\bckupsessao") Then IO.Directory.Delete(Application.StartupPath & "\bckupsessao", True)
+        ' A connection a job left open would keep the deleted file: SQLite may then see the new file as moved.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         IO.File.Delete(Arquivo)
         Ui.Mensagens.Clear()
     End Sub

@@ -14,7 +14,9 @@ Public Class CRepeatSessao
     Dim inti As Integer
     Private intIDcfgSessao As Integer
     Private intIDExp As Integer
+    Private strExperimentador As String
     Private intIDPart As Integer
+    Private strParticipante As String
     Private strTitulo As String
     Private intDurTempo As Integer
     Private intDurReforco As Integer
@@ -43,6 +45,7 @@ Public Class CRepeatSessao
     Dim intSequenciaComp As Integer
     Dim strPontosResumo As String
     Dim dtDataCadastro As DateTime
+    Dim dtRealizacaoSessao As Date
     Sub New()
         ' The database path is built from Application.StartupPath, so the file must sit in BDados
         ' under the executable's folder. The ACE 12.0 OLEDB provider must also be installed.
@@ -73,6 +76,11 @@ Public Class CRepeatSessao
         Next
         Return vTemp
     End Function
+    Public ReadOnly Property DataRealizacaoSessao As Date
+        Get
+            Return dtRealizacaoSessao
+        End Get
+    End Property
     Public ReadOnly Property DataCadastroSessao() As DateTime
         Get
             Return dtDataCadastro
@@ -81,6 +89,16 @@ Public Class CRepeatSessao
     Public ReadOnly Property IDCfgSessao() As Integer
         Get
             Return intIDcfgSessao
+        End Get
+    End Property
+    Public ReadOnly Property NomeExperimentador As String
+        Get
+            Return strExperimentador
+        End Get
+    End Property
+    Public ReadOnly Property NomeParticipante As String
+        Get
+            Return strParticipante
         End Get
     End Property
     Public Property Experimentador() As Integer
@@ -321,6 +339,39 @@ Public Class CRepeatSessao
                         MsgBox("8. Treino Programa Complexo. Ainda nao implementado", MsgBoxStyle.Critical, "Não Implementado")
                 End Select
             End If
+            ocon.Close()
+            ' The experimenter's name (table_user column 1), the participant's nick (table_participante
+            ' column 2) and the date the session was run (table_dados column 2).
+            Dim ocmd4 As OleDbCommand = ocon.CreateCommand
+            strSql = "SELECT * FROM table_user where ID_user=@idexp"
+            ocmd4.Parameters.AddWithValue("@idexp", intIDExp)
+            ocmd4.CommandText = strSql
+            ocon.Open()
+            Dim objreader4 As OleDbDataReader = ocmd4.ExecuteReader
+            If objreader4.Read() Then
+                strExperimentador = objreader4.GetString(1)
+            End If
+            ocon.Close()
+            Dim ocmd5 As OleDbCommand = ocon.CreateCommand
+            strSql = "SELECT * FROM table_participante where id_part=@idpart"
+            ocmd5.Parameters.AddWithValue("@idpart", intIDPart)
+            ocmd5.CommandText = strSql
+            ocon.Open()
+            Dim objreader5 As OleDbDataReader = ocmd5.ExecuteReader
+            If objreader5.Read() Then
+                strParticipante = objreader5.GetString(2)
+            End If
+            ocon.Close()
+            Dim ocmd6 As OleDbCommand = ocon.CreateCommand
+            strSql = "SELECT * FROM table_dados where idcfgsessao_dados=@idsessao"
+            ocmd6.Parameters.AddWithValue("@idsessao", idSessao)
+            ocmd6.CommandText = strSql
+            ocon.Open()
+            Dim objreader6 As OleDbDataReader = ocmd6.ExecuteReader
+            If objreader6.Read() Then
+                dtRealizacaoSessao = objreader6.GetDateTime(2)
+            End If
+            ocon.Close()
         Catch ex As Exception
             MsgBox("Não foi possível acessar a Sessão selecionada." & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Erro")
         End Try
@@ -336,17 +387,49 @@ Public Class CRepeatSessao
         obj.Componente = objRead.GetInt32(2)
         obj.Programa = objRead.GetInt32(3)
         obj.ValoresPrograma = objRead.GetString(4)
-        obj.ListaValoresPrograma = objRead.GetString(5)
-        obj.CorFundoSessao = objRead.GetString(6)
-        obj.CorOperandum = objRead.GetString(7)
+        If objRead.IsDBNull(5) = True Then
+            obj.ListaValoresPrograma = ""
+        Else
+            obj.ListaValoresPrograma = objRead.GetString(5)
+        End If
+        If objRead.IsDBNull(6) = True Then
+            obj.CorFundoSessao = ""
+        Else
+            obj.CorFundoSessao = objRead.GetString(6)
+        End If
+        If objRead.IsDBNull(7) = True Then
+            obj.CorOperandum = ""
+        Else
+            obj.CorOperandum = objRead.GetString(7)
+        End If
         obj.PainelPontos = objRead.GetBoolean(8)
-        obj.CorPainelPontos = objRead.GetString(9)
-        obj.CorFontePainelPontos = objRead.GetString(10)
+        If objRead.IsDBNull(9) = True Then
+            obj.CorPainelPontos = ""
+        Else
+            obj.CorPainelPontos = objRead.GetString(9)
+        End If
+        If objRead.IsDBNull(10) = True Then
+            obj.CorFontePainelPontos = ""
+        Else
+            obj.CorFontePainelPontos = objRead.GetString(10)
+        End If
         obj.CustoResposta = objRead.GetDouble(11)
         obj.Instrucao = objRead.GetBoolean(12)
-        obj.CorPainelInstrucao = objRead.GetString(13)
-        obj.CorFontePainelInstrucao = objRead.GetString(14)
-        obj.TextoInstrucao = objRead.GetString(15)
+        If objRead.IsDBNull(13) = True Then
+            obj.CorPainelInstrucao = ""
+        Else
+            obj.CorPainelInstrucao = objRead.GetString(13)
+        End If
+        If objRead.IsDBNull(14) = True Then
+            obj.CorFontePainelInstrucao = ""
+        Else
+            obj.CorFontePainelInstrucao = objRead.GetString(14)
+        End If
+        If objRead.IsDBNull(15) = True Then
+            obj.TextoInstrucao = ""
+        Else
+            obj.TextoInstrucao = objRead.GetString(15)
+        End If
         obj.ContinuaCronometro = objRead.GetBoolean(16)
         obj.ManterOperandumRC = objRead.GetBoolean(17)
         obj.TempoLimiteRC = objRead.GetInt32(18)
@@ -354,7 +437,11 @@ Public Class CRepeatSessao
         obj.IncCadaReforco = objRead.GetDouble(20)
         obj.LimitedHold = objRead.GetInt32(21)
         ' Column 22 lands in DirImagemRC here. CadastraSessao writes the same column to ImagemRC.
-        obj.DirImagemRC = objRead.GetString(22)
+        If objRead.IsDBNull(22) = True Then
+            obj.DirImagemRC = ""
+        Else
+            obj.DirImagemRC = objRead.GetString(22)
+        End If
         obj.RespConsumacao = objRead.GetBoolean(23)
     End Sub
     ''' <summary>
