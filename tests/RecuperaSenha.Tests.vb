@@ -1,4 +1,4 @@
-' Password recovery (ProgRefV4's "Esqueceu sua senha?" on the login panel): CRecuperaSenha.RecuperaSenha -> frmRecuperaSenha ->
+' Password recovery ("Esqueceu sua senha?" on ProgRefV4's login panel): CRecuperaSenha.RecuperaSenha -> frmRecuperaSenha ->
 ' the user is looked up -> the password goes by e-mail, with SSL, through the mail stand-in (stubs/MailServer).
 Public Class RecuperaSenhaTests
 
@@ -6,6 +6,20 @@ Public Class RecuperaSenhaTests
 
     Public Sub New()
         Banco.Novo()
+    End Sub
+
+    ' Clicks "Esqueceu sua senha?" on a new main window and fills frmRecuperaSenha.
+    Private Sub PedeSenha(login As String, email As String)
+        Dim principal As New frmPrincipal
+        principal.Show()
+        Dim lbl = Ui.Ctl(Of Label)(principal, "lblInfoRecuperaSenha")
+        Ui.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lbl, {EventArgs.Empty}),
+               Sub(f)
+                   Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = login
+                   Ui.Ctl(Of TextBox)(f, "txtEmail").Text = email
+                   Ui.Ctl(Of Button)(f, "btnOK").PerformClick()
+               End Sub)
+        principal.Dispose()
     End Sub
 
     <Fact>
@@ -25,12 +39,7 @@ Public Class RecuperaSenhaTests
         config("SmtpHost") = "localhost"
         config("SmtpPort") = Porta
 
-        Ui.Run(Sub() Call New CBancoDados.Dll_RecuperaSenha.CRecuperaSenha().RecuperaSenha(),
-               Sub(f)
-                   Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = login
-                   Ui.Ctl(Of TextBox)(f, "txtEmail").Text = email
-                   Ui.Ctl(Of Button)(f, "btnOK").PerformClick()
-               End Sub)
+        PedeSenha(login, email)
 
         Dim mensagem As String = IO.File.ReadAllText(IO.Directory.GetFiles(pasta).Single())
         Dim corpo As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mensagem.Substring(mensagem.IndexOf(vbCrLf & vbCrLf))))
@@ -40,12 +49,9 @@ Public Class RecuperaSenhaTests
 
     <Fact>
     Public Sub DadosSemUsuarioDaoAMensagemDoCodigo()
-        Ui.Run(Sub() Call New CBancoDados.Dll_RecuperaSenha.CRecuperaSenha().RecuperaSenha(),
-               Sub(f)
-                   Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "ninguem" & Guid.NewGuid().ToString("N")
-                   Ui.Ctl(Of TextBox)(f, "txtEmail").Text = "ninguem@mail.example"
-                   Ui.Ctl(Of Button)(f, "btnOK").PerformClick()
-               End Sub)
+        Call New CBancoDados.Dll_User.CUser With {.Nome = "Ana", .Email = "ana@mail.example", .Telefone = "3133334444", .Usuario = "ana",
+                                                  .Senha = "s1", .PermissaoAcesso = 1}.CadastroUser()
+        PedeSenha("ana", "outra@mail.example")
 
         Assert.Equal("...::: Error - Recuperação de Senha ::...: Não foi encontrado nenhum USUÁRIO com os dados fornecidos! ", Ui.Mensagens.Last())
     End Sub
