@@ -244,10 +244,7 @@ Public Class AnaliseTests
         Dim a = Analisa("Simples")
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "grafico_analise.JPG")
         IO.File.Delete(arquivo)
-        Clica(a, "btnSalvarGraf", Sub(d)
-                                      d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
-                                      d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
-                                  End Sub)
+        Clica(a, "btnSalvarGraf", Sub(d) Ui.Arquivo(d, arquivo, "Save"))
         Assert.Equal({&HFF, &HD8}, IO.File.ReadAllBytes(arquivo).Take(2).Select(Function(b) CInt(b)))
         ' Mono's clipboard gives no image back, so the copy is only run.
         Clica(a, "btnCopyClipBoard")

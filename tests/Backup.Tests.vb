@@ -166,8 +166,7 @@ Public Class BackupTests
 
     ' Answers Mono's open-file dialog with this file, typed in its file name box.
     Private Shared Sub Arquivo(f As Form, strCaminho As String)
-        f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = strCaminho
-        Clica(f, "Open")
+        Ui.Arquivo(f, strCaminho, "Open")
     End Sub
 
     ' ---- rows written through 006's classes, as the program writes them ----

@@ -49,6 +49,14 @@ Public Module Ui
         Return DirectCast(f.Controls.Find(nome, True)(0), T)
     End Function
 
+    ' Answers Mono's file dialog as a user typing the path and pressing botao: the typed name counts
+    ' only while no item of its file list is selected.
+    Public Sub Arquivo(f As Form, caminho As String, botao As String)
+        For Each lista In f.Controls.OfType(Of ListView)() : lista.SelectedItems.Clear() : Next
+        f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = caminho
+        f.Controls.OfType(Of Button).First(Function(b) b.Text = botao).PerformClick()
+    End Sub
+
     ' Lets pending window messages and timer ticks run for ms milliseconds.
     Public Sub Espera(ms As Integer, Optional ate As Func(Of Boolean) = Nothing)
         Dim fim = DateTime.Now.AddMilliseconds(ms)
