@@ -110,6 +110,21 @@ Public Class BackupTests
         Assert.Equal({"X", "Y"}, no.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s))
     End Sub
 
+    ' Logged in: the session configured here was run on the other machine; the update puts the done one in
+    ' its place, with its initial instruction.
+    <Fact>
+    Public Sub AtualizaSessaoConfiguradaQueOOutroArquivoTemRealizada()
+        Dim idAna = NovoUser("Ana", "ana", 2)
+        Sessao(Participante(NovoProjeto("Projeto A", idAna), "G1", "X"), "S1", "Leia", idAna)
+        Dim strOutro = IO.Path.Combine(strPasta, "DBprogrefv4.mdb")
+        IO.File.Copy(Banco.Arquivo, strOutro)
+        Banco.Valor("UPDATE table_cfgsessao SET coleta_cfgsessao = 0")
+        Banco.Valor("DELETE FROM table_dados")
+        Inicia("ana")
+        Atualiza("Button1", strOutro, "chkListAtualizar")
+        Assert.Equal(Projeto(strOutro, "Projeto A"), Projeto(Banco.Arquivo, "Projeto A"))
+    End Sub
+
     ' ---- the program as the user drives it ----
 
     ' ProgRefV4 started again on the database (which has its administrator); logs in when given a login.

@@ -150,10 +150,11 @@ Public Class PrincipalTests
         Assert.False(New Dll_User.CUser().BuscaAdm())
     End Sub
 
+    ' The login ignores letter case; a wrong password is refused and logs nothing.
     <Fact>
     Public Sub EntraESai()
         Abre()
-        Entra("ana", "s1")
+        Entra("ANA", "s1")
         Assert.Equal("Login Realizado.", Texto("lblInfoLogin"))
         Assert.Equal("Nome: Ana Souza", Texto("lblInfoUserNome"))
         Assert.Equal("Logout", Texto("btnLogin"))
@@ -163,6 +164,10 @@ Public Class PrincipalTests
         Assert.Equal("Fazer Login.", Texto("lblInfoLogin"))
         Assert.Equal("Login", Texto("btnLogin"))
         Assert.False(Visivel("pnlLogado"))
+        Entra("ana", "s2")
+        Assert.Contains("Senha ou Usuário não confere", Ui.Mensagens.Last())
+        Assert.Equal("Fazer Login.", Texto("lblInfoLogin"))
+        Assert.Equal("1", Banco.Valor("SELECT COUNT(*) FROM table_login"))
     End Sub
 
     ' The administrator registers an experimenter in frmCadUser; the new user logs in without the admin panel.
@@ -179,6 +184,7 @@ Public Class PrincipalTests
         Assert.Contains("Cadastro realizado com sucesso!", Ui.Mensagens.Last())
         Assert.Equal("", Ctl(Of TextBox)(f, "txtNome").Text)
         Assert.True(Usuario("Bia Lima", "bia", "s2", 3))
+        Assert.Equal("3333", Banco.Valor("SELECT telefone_user FROM table_user WHERE usuario_user = 'bia'"))
         f.Close()
         Clique("btnLogin")
         Entra("bia", "s2")
@@ -320,9 +326,13 @@ Public Class PrincipalTests
         Clique("btnAddGrupo", Sub(f)
                                   If TypeOf f IsNot frmCadGrupo Then Return
                                   Preenche(f, "txtNome", "G1", "txtDescricao", "linha de base")
+                                  Clica(f, "btnCadGrupo")
+                                  Preenche(f, "txtNome", "G1", "txtDescricao", "outro")
                                   Clica(f, "btnCadGrupo", "btnClose")
                               End Sub)
-        Assert.Contains("Cadastro realizado com sucesso!", Ui.Mensagens.Last())
+        Assert.Contains("Cadastro realizado com sucesso!", Ui.Mensagens(Ui.Mensagens.Count - 2))
+        Assert.Contains("Já existe um Grupo com  esse nome no Projeto.", Ui.Mensagens.Last())
+        Assert.Single(No("Projeto A").Nodes)
         Seleciona("Projeto A", "G1")
         Assert.True(Visivel("pnlInfoTreeViewGrupo"))
         Assert.Equal("G1", Texto("lblNickGrupo"))
@@ -330,20 +340,27 @@ Public Class PrincipalTests
         Assert.Equal("linha de base", Grupo(CInt(No("Projeto A", "G1").Tag)).Descricao)
     End Sub
 
+    ' A name another group of the same project has is refused; one a group of another project has is not.
     <Fact>
     Public Sub EditaGrupo()
         Abre()
-        Dim intGrupo = NovoGrupo(NovoProjeto("Projeto A"), "G1")
+        Dim intProjeto = NovoProjeto("Projeto A")
+        Dim intGrupo = NovoGrupo(intProjeto, "G1")
+        NovoGrupo(intProjeto, "G3")
+        NovoGrupo(NovoProjeto("Projeto B"), "G2")
         Entra("ana", "s1")
         Seleciona("Projeto A", "G1")
         Dim strNome As String = Nothing
         Clique("btnEditGrupo", Sub(f)
                                    If TypeOf f IsNot frmCadGrupo Then Return
                                    strNome = Ctl(Of TextBox)(f, "txtNome").Text
-                                   Preenche(f, "txtNome", "G2")
+                                   Preenche(f, "txtNome", "G3")
                                    Clica(f, "btnCadGrupo")
+                                   Preenche(f, "txtNome", "G2")
+                                   Clica(f, "btnCadGrupo", "btnClose")
                                End Sub)
         Assert.Equal("G1", strNome)
+        Assert.Equal({"CBancoDados: Já Existe outro Grupo com esse Nome no Projeto.", "Alteração: Grupo: G2" & vbCrLf & " Alterado com sucesso!"}, Ui.Mensagens)
         Seleciona("Projeto A", "G2")
         Assert.Equal("G2", Texto("lblNickGrupo"))
         Assert.Equal("G2", Grupo(intGrupo).Nome)
@@ -386,21 +403,27 @@ Public Class PrincipalTests
         Assert.Equal("Psicologia", objPart.Curso)
     End Sub
 
+    ' The nick of another participant of the group is refused.
     <Fact>
     Public Sub EditaParticipante()
         Abre()
-        Dim intPart = NovoParticipante(NovoGrupo(NovoProjeto("Projeto A"), "G1"), "P1")
+        Dim intGrupo = NovoGrupo(NovoProjeto("Projeto A"), "G1")
+        Dim intPart = NovoParticipante(intGrupo, "P1")
+        NovoParticipante(intGrupo, "P2")
         Entra("ana", "s1")
         Seleciona("Projeto A", "G1", "P1")
         Dim strNome As String = Nothing
         Clique("btnAlterarPart", Sub(f)
                                      If TypeOf f IsNot frmCadParticipante Then Return
                                      strNome = Ctl(Of TextBox)(f, "txtNome").Text
-                                     Preenche(f, "txtNome", "Carlos Dias", "txtCelular", "9999")
+                                     Preenche(f, "txtNick", "P2", "txtNome", "Carlos Dias", "txtCelular", "9999")
                                      Ctl(Of RadioButton)(f, "rbtnMasculino").Checked = True
                                      Clica(f, "btnCadPart")
+                                     Preenche(f, "txtNick", "P1")
+                                     Clica(f, "btnCadPart", "btnClose")
                                  End Sub)
         Assert.Equal("Carla Dias", strNome)
+        Assert.Contains("Já Existe outro Participante com esse Nick no Grupo.", Ui.Mensagens(Ui.Mensagens.Count - 2))
         Assert.Contains("Registro Alterado com sucesso !", Ui.Mensagens.Last())
         Seleciona("Projeto A", "G1", "P1")
         Assert.Equal("Carlos Dias", Texto("lblNomePart"))
@@ -408,12 +431,23 @@ Public Class PrincipalTests
         Assert.Equal("9999", Participante(intPart).Celular)
     End Sub
 
-    ' frmDelProjeto deletes the ticked projects with their groups and participants.
+    ' frmDelProjeto deletes the ticked projects with their groups, participants, sessions and user links.
     <Fact>
     Public Sub ExcluiProjeto()
         Abre()
-        Dim intGrupo = NovoGrupo(NovoProjeto("Projeto A"), "G1")
+        Dim intProjeto = NovoProjeto("Projeto A")
+        Dim intGrupo = NovoGrupo(intProjeto, "G1")
         Dim intPart = NovoParticipante(intGrupo, "P1")
+        Call New Dll_User.CUser().CadastraUserProj(intProjeto, NovoUsuario("Bia Lima", "bia", "s2", 2))
+        Dim objSessao As New Dll_CadCfgSessao.CCfgSessao With {.Experimentador = 1, .Participante = intPart, .Titulo = "S1", .DuracaoTempo = 10,
+            .TipoPrograma = 1, .TextoInstrucaoInicial = "Leia", .Componente = 1, .Programa = 3, .ValoresPrograma = "5", .SequenciaComponentes = "1"}
+        Ui.Run(Sub()
+                   objSessao.CadastroInstrucao()
+                   objSessao.CadastroConfiguracaoSessao()
+                   objSessao.CadastroProgramasSessao()
+                   objSessao.CadastroSequenciaComponentes()
+                   objSessao.CadastraDadosSessao(objSessao.IDCfgSessao, Now, "1|2|3")
+               End Sub)
         NovoProjeto("Projeto B")
         Entra("ana", "s1")
         Clique("btnDelProjeto", Sub(f)
@@ -427,6 +461,9 @@ Public Class PrincipalTests
         Assert.Null(Projeto("Projeto A"))
         Assert.Null(Grupo(intGrupo))
         Assert.Null(Participante(intPart))
+        For Each strTabela In {"cfgsessao", "cfgprog", "seqcomp", "dados", "instrucao", "userproj"}
+            Assert.Equal(strTabela & " 0", strTabela & " " & Banco.Valor("SELECT COUNT(*) FROM table_" & strTabela))
+        Next
     End Sub
 
     ' btnExcluir on a group deletes it with its participants.

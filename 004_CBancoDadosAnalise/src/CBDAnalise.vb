@@ -105,7 +105,7 @@ Public Class CBDAnalise
         End Get
     End Property
     ''' <summary>
-    ''' The session's record: "code|ms|" pairs (shared/notes/session-runner.md).
+    ''' The session's record: "code|ms|" pairs, as 008_CSessao's frmSessao writes it.
     ''' </summary>
     Public ReadOnly Property ResultadoDados As String
         Get

@@ -228,6 +228,8 @@ Partial Public Class frmCadCfgSessao
 
         If Me.txtTitulo.Text = "" Then
             strMensagem = "Digite um Título para sessão." + vbCrLf
+        ElseIf lstTitulos.FindStringExact(txtTitulo.Text) <> -1 Then
+            strMensagem = "Título já cadastrado. Escolha outro." + vbCrLf
         End If
 
         ' At least one end rule, time or reinforcer count, must be chosen.

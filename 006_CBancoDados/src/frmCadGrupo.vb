@@ -100,7 +100,7 @@ Public Class frmCadGrupo
                 cGrupoEdit.Descricao = txtDescricao.Text
 
                 If cGrupoEdit.ExisteNomeGrupoEdit(intGrupoEdit) Then
-                    MsgBox("Já Existe outro Projeto com esse Título Cadastrado.")
+                    MsgBox("Já Existe outro Grupo com esse Nome no Projeto.")
 
                     txtNome.SelectAll()
                     txtNome.Focus()

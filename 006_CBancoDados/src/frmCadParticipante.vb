@@ -161,6 +161,7 @@ Public Class frmCadParticipante
 
             'Buscando dados do participante.
             If objPartEdit.BuscaPart(intPartEdit) Then
+                intIDGrupo = objPartEdit.IDGrupo
                 txtNick.Text = objPartEdit.Nick
                 txtNome.Text = objPartEdit.Nome
                 rbtnFeminino.Checked = objPartEdit.Genero

@@ -629,7 +629,6 @@ Public Class CCfgSessao
                 DELETACfgSessao(intidcfgSessaoDelete)
                 DELETACfgProg(intidcfgSessaoDelete)
                 DELETASeqComp(intidcfgSessaoDelete)
-                DELETAInstrucaoIni(InstrucaoInicial)
             End If
         Catch ex As Exception
             ' This is the only place that sets Erro. Nothing in this class sets it back to False,

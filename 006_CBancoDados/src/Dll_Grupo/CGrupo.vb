@@ -128,6 +128,7 @@ Public Class CGrupo
 
             If DataVerifica.Read() Then
                 intIDgrupo = DataVerifica.GetInt32(0)
+                strErro = "Favor escolher outro nome para o Grupo." & vbNewLine & "Já existe um Grupo com  esse nome no Projeto."
                 cmdVerifica.Cancel()
                 connVerifica.Close()
                 DataVerifica.Close()
@@ -258,11 +259,12 @@ Public Class CGrupoEdit
         Dim cmdGrupoValidacao As OleDb.OleDbCommand = ConnGrupoValidacao.CreateCommand
 
         Try
-            strSql = "SELECT * FROM table_grupo WHERE id_grupo <> @id and nick_grupo like @nome"
+            strSql = "SELECT * FROM table_grupo WHERE id_grupo <> @id and nick_grupo like @nome and idproj_grupo = (SELECT idproj_grupo FROM table_grupo WHERE id_grupo = @idgrupo)"
 
             cmdGrupoValidacao.Parameters.Clear()
             cmdGrupoValidacao.Parameters.AddWithValue("@id", intId)
             cmdGrupoValidacao.Parameters.AddWithValue("@nome", strNome)
+            cmdGrupoValidacao.Parameters.AddWithValue("@idgrupo", intId)
             cmdGrupoValidacao.CommandText = strSql
             ConnGrupoValidacao.Open()
 

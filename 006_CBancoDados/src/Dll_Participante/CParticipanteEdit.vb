@@ -168,7 +168,8 @@ Public Class CParticipanteEdit
                 'carrega as informações nas variáveis globais
                 intIDPart = resultado.GetInt32(0)
                 ' All columns are read by position, in the same order as the INSERT in
-                ' CParticipante. IDGrupo (column 1) is not loaded.
+                ' CParticipante.
+                intIDGrupo = resultado.GetInt32(1)
                 strNick = resultado.GetString(2)
                 strNome = resultado.GetString(3)
                 blnGenero = resultado.GetBoolean(4)

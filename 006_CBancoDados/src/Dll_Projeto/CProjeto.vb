@@ -538,7 +538,7 @@ Public Class CProjeto
     Public Sub DeletaProjeto(ByVal strTituloProj As String)
         ' Deletes bottom-up, so no row is removed before the rows that refer to it. For each
         ' session: its cfgprog, seqcomp, dados and instrucao rows, then the session itself. Then
-        ' each participant, each group, and finally the project. Each delete opens its own
+        ' each participant, each group, and finally the project and its user links. Each delete opens its own
         ' connection and catches its own error. A failing step therefore shows a message and the
         ' cascade carries on, and there is no transaction to roll back.
         Dim i, j, k, intidproj As Integer
@@ -862,6 +862,9 @@ Public Class CProjeto
             objCommand.Parameters.AddWithValue("@idprob", idproj)
             objCommand.CommandText = strSql
             objConnection.Open()
+            objCommand.ExecuteNonQuery()
+            ' The project's links to its users go with it.
+            objCommand.CommandText = "DELETE * FROM table_userproj WHERE Idproj_userproj = @idproj"
             objCommand.ExecuteNonQuery()
             objConnection.Close()
         Catch ex As Exception
