@@ -1,7 +1,7 @@
 ' AnaliseProgRef4 (007) and its analysis windows (004), driven as a user would: log in, pick the
 ' participant in the tree, pick a done session in the history, Analisar. Each record is written into
-' table_dados in the session runner's format (shared/notes/session-runner.md) with its configuration
-' rows, so every figure below is known in advance.
+' table_dados as 008_CSessao's frmSessao writes it, with its configuration rows, so every figure below
+' is known in advance.
 Public Class AnaliseTests
     Implements IDisposable
 
@@ -20,6 +20,8 @@ Public Class AnaliseTests
     Const Tipo4 = "4|10000|4|20000|4|30000|5|40000|12|40000|4|50000|5|60000|12|60000|4|62500|4|65000|4|67500|5|70000|12|70000|4|80000|4|90000|5|120500|15|120500|3|120500|"
     ' Type 5 changed every 30 s.
     Const Tipo5 = "5|10000|4|20000|12|30000|4|40000|5|50000|12|60000|5|70000|12|90000|4|100000|5|110000|15|120000|3|120000|"
+    ' FR 2 ended by its second reinforcer at 4.5 s, before the first minute.
+    Const Curta = "4|1000|5|2000|4|3000|5|4500|15|4500|3|4500|"
 
     Public Sub New()
         Banco.Novo()
@@ -34,6 +36,7 @@ Public Class AnaliseTests
         Sessao(4, "DoisCompRef", 3, {"3,2", "3,2"}, DoisCompRef, "1|2|1|", 0, 2, 0)
         Sessao(5, "Tipo4", 4, {"3,3", "3,1", "3,2"}, Tipo4, "1|2|1|2|", 0, 1, 0)
         Sessao(6, "Tipo5", 5, {"3,1", "3,1", "3,1"}, Tipo5, "1|2|1|2|", 30, 0, 0)
+        Sessao(7, "Curta", 1, {"3,2"}, Curta)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -145,6 +148,13 @@ Public Class AnaliseTests
         Assert.Equal({"30000,3", "60000,6", "90000,9", "120004,12"}, Pontos(a, "serieReforco"))
         Assert.Equal({30000.0, 60000.0, 90000.0, 120004.0}, Grafico(a).Annotations.Select(Function(m) m.AnchorDataPoint.XValue))
         Assert.Equal("120004,12", Pontos(a, "serieResposta").Last())
+    End Sub
+
+    <Fact>
+    Public Sub SessaoCurta_UmaLinhaParcial()
+        Dim a = Analisa("Curta")
+        ' Under a minute the whole session is one partial row, up to its end.
+        Assert.Equal({"00:00:04 4 2", "TOTAL 4 2"}, Linhas(a, "dtgridTabela", 0, 1, 2))
     End Sub
 
     <Fact>

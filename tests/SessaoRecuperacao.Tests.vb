@@ -1,5 +1,5 @@
-' Needs 002_ProgRefV4 in the build (tests reference ProgRefV4.vbproj). 002 reads the first 40 characters of the
-' backup (frmPrincipal CadastraDadosSessao), so the session makes a few responses.
+' Needs 002_ProgRefV4 in the build (tests reference ProgRefV4.vbproj). The session is cut after one response, so
+' its backup is shorter than the 40 characters frmPrincipal.CadastraDadosSessao reads the header from.
 Partial Public Class SessaoTests
 
     <Fact>
@@ -9,7 +9,7 @@ Partial Public Class SessaoTests
         Dim copia As String = IO.Path.GetTempFileName()
         Roda(obj.IDCfgSessao, Sub(f)
                                   Dim op = Ctl(Of Button)(f, "btnOperandum")
-                                  For i = 1 To 4 : op.PerformClick() : Ui.Espera(50) : Next
+                                  op.PerformClick()
                                   ' Had the program died here, this is the backup it would leave.
                                   IO.File.Copy(pasta & "\bdtxtsessao.txt", copia, True)
                                   Tecla(f, Keys.Escape)
@@ -25,7 +25,7 @@ Partial Public Class SessaoTests
 
         Assert.False(IO.Directory.Exists(pasta))
         Dim registro = Valor("SELECT resultado_dados FROM table_dados WHERE idcfgsessao_dados = " & obj.IDCfgSessao)
-        Assert.Equal("5,5,5,5", Codigos(Eventos(registro, obj.IDCfgSessao)))
+        Assert.Equal("5", Codigos(Eventos(registro, obj.IDCfgSessao)))
         Assert.Equal("3", Valor("SELECT coleta_cfgsessao FROM table_cfgsessao WHERE id_cfgsessao = " & obj.IDCfgSessao))
     End Sub
 

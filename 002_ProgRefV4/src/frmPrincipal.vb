@@ -443,7 +443,7 @@ Public Class frmPrincipal
             cmd.Cancel()                                            'Cancela o comando SQL 
             conn.Close()                                            'Fecha a conexão com o BD
             dataReader.Close()                                      'Fecha o objeto {dataReader}
-            strSQL = strDados.Substring(0, 40)
+            strSQL = Strings.Left(strDados, 40)
             Dim strCfgData() As String  'Vetor com os dados da coleta
             'ESTRUTURA DO BD
             '[id_dados] [idcfgsessao_dados] [data_dados] [resultado_dados]

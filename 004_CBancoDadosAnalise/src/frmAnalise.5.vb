@@ -43,20 +43,21 @@ Partial Public Class frmAnalise
         Nulo = True
 
         ' Scans backward from the last row and stops at the first end marker found; row 0 is never
-        ' examined. Code 15 ends the session on a whole minute and sets TemErro, so later events
-        ' are folded into the last row below. Codes 16 and 17 end it on a whole second. With no
-        ' marker, Tempo stays 0, no interval rows are built, and only the TOTAL row is added.
+        ' examined. Code 15 ends the session on a whole minute, or at its end when under a minute,
+        ' and sets TemErro, so later events are folded into the last row below. Codes 16 and 17 end
+        ' it on a whole second. With no marker, Tempo stays 0, no interval rows are built, and only
+        ' the TOTAL row is added.
         While Nulo = True And intLinha > 0
             If CInt(VetorDados(intLinha, 0)) = 15 Then
                 Tempo = VetorDados(intLinha, 1)
-                ' Example: 125400 becomes 120000.
-                Tempo = Tempo - Tempo Mod 60000
+                ' Example: 125400 becomes 120000; 4500 stays 4500.
+                If Tempo >= 60000 Then Tempo = Tempo - Tempo Mod 60000
                 Nulo = False
                 TemErro = True
                 ' A code 7 row just before the marker is truncated to its whole minute, like
                 ' Tempo, and written back into VetorDados, so the change stays in the array.
-                ' Repeating it leaves the value unchanged.
-                If CInt(VetorDados(intLinha - 1, 0)) = 7 Then
+                ' Repeating it leaves the value unchanged. Under a minute it is kept.
+                If CInt(VetorDados(intLinha - 1, 0)) = 7 And Tempo >= 60000 Then
                     UltMs = VetorDados(intLinha - 1, 1)
                     UltMs = UltMs - UltMs Mod 60000
                     VetorDados(intLinha - 1, 1) = Str(UltMs)
