@@ -304,6 +304,27 @@ Partial Public Class SessaoTests
     End Sub
 
     <Fact>
+    Public Sub CarryOver_OComponenteQueVoltaRetomaARazao()
+        ' Both components FR 2, changing every 1 s; one response in each visit (~0, 1.5, 2.5, 3.5 s). With
+        ' carry-over the response of the first visit counts on the return; without, no visit reaches 2.
+        Dim fr2 As Action(Of CBancoDados.Dll_CadCfgSessao.CCfgSessao) = Sub(p)
+                                                                            p.Programa = 3
+                                                                            p.ValoresPrograma = "2"
+                                                                        End Sub
+        Dim registros As New List(Of String)
+        For Each blnCarryOver In {True, False}
+            Dim obj = Configura(0, 2, 3, fr2, fr2)
+            obj.TempoTroca = 1
+            obj.CarryOver = blnCarryOver
+            obj.SequenciaComponentes = "1|2|"
+            obj.CadastroSequenciaComponentes()
+            registros.Add(Codigos(Clica(obj.IDCfgSessao, 0, 1500, 1000, 1000)))
+        Next
+        Assert.Equal("4,12,4,12,5,12,5,15,3", registros(0))
+        Assert.StartsWith("4,12,4,12,4,12,4,12,", registros(1))
+    End Sub
+
+    <Fact>
     Public Sub TrocaPorReforcos_TimeOutEmTempoDeSessao_ComORelogioParado()
         ' Component 1: CRF with a consummatory response and the clock stopped until it is made (0.5 s);
         ' the reinforcer changes the component, with a 1 s timeout counted in session time.

@@ -23,9 +23,14 @@ Public Class frmSessao
     Private blnEloInicial As Boolean
     'Contingência do elo em vigor
     Private lstValores As New List(Of Double)
-    Private dicIndice As New Dictionary(Of CInfoPrograma, Integer)  'Posição na lista de VR e VI
+    Private dicIndice As New Dictionary(Of CInfoPrograma, Integer)  'Posição na lista de VR, VI e VT
     Private intValor, intRespostas, intInicio, intJanelaDRH As Integer
     Private lstDRH As New List(Of Integer)
+    'Carry over: elo em que cada componente (1 e 2) parou, Nothing até a primeira saída, e o que já
+    'corria dele: respostas, ms do requisito, do FT e do VT, e ms de cada resposta na janela do DRH
+    Private objProgSaida(2) As CInfoPrograma
+    Private intSaida(2, 3) As Integer
+    Private lstDRHSaida(2) As List(Of Integer)
     Private intReforcos, intReforcosComp As Integer
     Private dblPontos As Double
     'Resposta de consumação
@@ -112,7 +117,19 @@ Public Class frmSessao
         intComp = lstSequencia(intSequencia)
         intReforcosComp = 0
         blnEloInicial = objElo(intComp, 0) IsNot Nothing
+        'Carry over: o componente que volta retoma o elo e o requisito em que parou
+        If objProgSaida(intComp) IsNot Nothing Then blnEloInicial = objProgSaida(intComp) Is objElo(intComp, 0)
         IniciaPrograma(objElo(intComp, If(blnEloInicial, 0, 1)), t)
+        If objProgSaida(intComp) IsNot Nothing Then
+            intRespostas = intSaida(intComp, 0)
+            intInicio = t - intSaida(intComp, 1)
+            objRelogio.objFT.TempoIniFT = t - intSaida(intComp, 2)
+            objRelogio.intVT = t - intSaida(intComp, 3)
+            lstDRH.AddRange(lstDRHSaida(intComp).Select(Function(x) t - x))
+            If objProg.Programa = 10 Then
+                For i = 1 To dicIndice(objProg) : objRelogio.objVT.IncrementaValorLista() : Next
+            End If
+        End If
         btnOperandum.Visible = True
     End Sub
 
@@ -213,7 +230,7 @@ Public Class frmSessao
         Registra(intCodigo, t)
         intReforcos += 1
         intReforcosComp += 1
-        If objProg.Programa = 4 Or objProg.Programa = 6 Then dicIndice(objProg) = (dicIndice(objProg) + 1) Mod lstValores.Count
+        If objProg.Programa = 4 Or objProg.Programa = 6 Or objProg.Programa = 10 Then dicIndice(objProg) = (dicIndice(objProg) + 1) Mod lstValores.Count
         If objElo(intComp, 0) IsNot Nothing Then
             blnEloInicial = True
             IniciaPrograma(objElo(intComp, 0), t)
@@ -288,6 +305,14 @@ Public Class frmSessao
     'Troca de componente; com time out, o operandum sai até FimTO
     Private Sub TrocaComponente(ByVal t As Integer)
         Registra(12, t)
+        If objCfg.CarryOver Then
+            objProgSaida(intComp) = objProg
+            intSaida(intComp, 0) = intRespostas
+            intSaida(intComp, 1) = t - intInicio
+            intSaida(intComp, 2) = t - objRelogio.objFT.TempoIniFT
+            intSaida(intComp, 3) = t - objRelogio.intVT
+            lstDRHSaida(intComp) = lstDRH.Select(Function(x) t - x).ToList
+        End If
         intSequencia = (intSequencia + 1) Mod lstSequencia.Count
         If objCfg.TimeOut > 0 Then
             btnOperandum.Visible = False
