@@ -202,7 +202,7 @@ Partial Public Class frmAnalise
             RespCons = 0
             Reforco = 0
             ReforcoRec = 0
-            ' Tempo is already truncated, so every suggested length divides it exactly.
+            ' Tempo is already truncated from one minute up; every suggested length divides it exactly.
             Call FatorarErro(Tempo)
             pnlErro.Visible = True
         Else
