@@ -173,8 +173,8 @@ Public Class CInfoPrograma
 
                 ' Each set opens its own connection and runs one query, so loading several objects
                 ' costs one query apiece.
+                Dim objConexao As New OleDb.OleDbConnection
                 Try
-                    Dim objConexao As New OleDb.OleDbConnection
                     objConexao.ConnectionString = strConn
                     Dim objComando1 As OleDbCommand = objConexao.CreateCommand
                     objComando1.Cancel()
@@ -187,7 +187,7 @@ Public Class CInfoPrograma
                     objComando1.CommandText = strSqlobj
                     objConexao.Open()
 
-                    Dim dadosPrograma2 As OleDb.OleDbDataReader = objComando1.ExecuteReader
+                    Using dadosPrograma2 As OleDb.OleDbDataReader = objComando1.ExecuteReader
 
                     If dadosPrograma2.Read() Then
                         ' A NULL in column 1 or 2 throws into the Catch. If only column 2 is NULL,
@@ -195,6 +195,7 @@ Public Class CInfoPrograma
                         strProgramaNome = dadosPrograma2.GetString(1)
                         strProgramaAbreviatura = dadosPrograma2.GetString(2)
                     End If
+                    End Using
 
                     objComando1.Cancel()
                     objConexao.Close()
@@ -203,6 +204,8 @@ Public Class CInfoPrograma
                     ' The error is shown and not rethrown, so the caller goes on loading the rest
                     ' of the row.
                     MsgBox("Erro ao CARREGAR VALORES DO PROGRAMA COMPLEXO." & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+                Finally
+                    objConexao.Close()
                 End Try
 
             End If
