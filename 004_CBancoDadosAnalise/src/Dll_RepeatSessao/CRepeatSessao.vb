@@ -271,8 +271,8 @@ Public Class CRepeatSessao
     ''' stays in place.
     ''' </summary>
     Public Sub BuscaRepeteSessao(ByVal idSessao As Integer)
+        Dim objConexao As New OleDb.OleDbConnection
         Try
-            Dim objConexao As New OleDb.OleDbConnection
             objConexao.ConnectionString = strConn 'CONEXAO COM BANCO DE DADOS
             Dim objComando1 As OleDbCommand = objConexao.CreateCommand 'BUSCA SESSAO NO BANCO DE DADOS
             Dim objComando2 As OleDbCommand = objConexao.CreateCommand 'BUSCA INSTRUCAO INICIAL
@@ -454,6 +454,8 @@ Public Class CRepeatSessao
 
         Catch ex As Exception
             MsgBox("Não foi possível acessar a Sessão selecionada." & vbNewLine & ex.Message)
+        Finally
+            objConexao.Close()
         End Try
 
 
