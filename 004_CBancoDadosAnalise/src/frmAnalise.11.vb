@@ -63,8 +63,7 @@ Partial Public Class frmAnalise
             End If
             For intI = 0 To ConvStrVetor(objRepeteSessao.objProg3.ListaValoresPrograma).Count - 1
                 intValor = ConvStrVetor(objRepeteSessao.objProg3.ListaValoresPrograma)(intI)
-                ' Here each option's value is the element itself. The third block uses the 1-based
-                ' position instead.
+                ' Here each option's value is the element itself.
                 strHtml = strHtml & "<option value=""" & intValor.ToString & """>" & intValor.ToString & "</option> "
                 If strMaxElem = "" Then
                     ' Equivalent to intValor >= intMax. For list 5, 12, 3 this yields intMax 12
@@ -110,6 +109,7 @@ Partial Public Class frmAnalise
                 End If
             Next
             strHtml = strHtml & "<tr><td><strong>Programa:</strong></td><td class=""dados"">Segundo Elo Tand:" & objRepeteSessao.objProg4.ProgramaNome & "</td>    <td>&nbsp;</td></tr><tr><td class=""dados"">" & objRepeteSessao.objProg4.ProgramaAbreviatura & "(" & strAvg & ") </td><td>&nbsp;</td>   <td>&nbsp;</td></tr>"
+            lblProg2.Text += " " & objRepeteSessao.objProg4.ProgramaAbreviatura & "(" & strAvg & ")"
             '***************************************************************************
             'Criar Variaveis
             strAvg = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(1).ToString
@@ -151,74 +151,11 @@ Partial Public Class frmAnalise
             strHtml = strHtml & "<tr><td>Valor M&eacute;dio </td><td class=""dados"">" & strAvg & " </td></tr>"
             strHtml = strHtml & "<tr><td>Valor M&aacute;ximo: </td><td class=""dados"">" & strMaxElem & "</td></tr>"
             strHtml = strHtml & "<tr><td>Valor M&iacute;nimo: </td><td class=""dados"">" & strMinElem & "</td></tr>"
-            strHtml = strHtml & "<tr><td>N&uacute;mero Elementos: </td><td class=""dados"">" & strNElem & "</td></tr></table>"
-        End If
+            strHtml = strHtml & "<tr><td>N&uacute;mero Elementos: </td><td class=""dados"">" & strNElem & "</td></tr>"
+        Else
         strHtml = strHtml & "<tr><td><strong>Programa:</strong></td><td class=""dados"">Segundo ELO Tand:" & objRepeteSessao.objProg4.ProgramaNome & "</td>    <td>&nbsp;</td></tr><tr><td class=""dados"">" & objRepeteSessao.objProg4.ProgramaAbreviatura & "(" & objRepeteSessao.objProg4.ValoresPrograma & ") </td><td>&nbsp;</td>   <td>&nbsp;</td></tr>"
         ' Adds the second link after the first, e.g. "Tand VI(30)" becomes "Tand VI(30) FR(5)".
         lblProg2.Text += " " & objRepeteSessao.objProg4.ProgramaAbreviatura & "(" & objRepeteSessao.objProg4.ValoresPrograma & ")"
-        ' This block applies the same parsing to objProg4 again and writes a further set of
-        ' distribution, value and summary rows.
-        If objRepeteSessao.objProg4.Programa = 4 Or objRepeteSessao.objProg4.Programa = 6 Or objRepeteSessao.objProg4.Programa = 10 Then
-            strMaxElem = ""
-            strMinElem = ""
-            'verifica os dados sobre os Elementos
-            For intI = 0 To ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma).Count - 1
-                If ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI).ToString = "AvgValue" Then
-                    strAvg = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI).ToString = "NumElem" Then
-                    strNElem = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI).ToString = "MaxValue" Then
-                    strMaxElem = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI).ToString = "MinValue" Then
-                    strMinElem = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI + 1).ToString
-                ElseIf ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI).ToString = "Distribuicao" Then
-                    strDist = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(intI + 1).ToString
-                End If
-            Next
-            'Criar Variaveis
-            strAvg = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(1).ToString
-            strNElem = ConvStrVetor(objRepeteSessao.objProg4.ValoresPrograma)(3).ToString
-            If strDist = "1" Then
-                strDist = "Aleatório"
-            ElseIf strDist = "2" Then
-                strDist = "Distribuição Fleshler e Hoffman (1962)"
-            ElseIf strDist = "3" Then
-                strDist = "Distribuição Catania e Reynolds (1968)"
-            ElseIf strDist = "4" Then
-                strDist = "Manual"
-            End If
-            strHtml = strHtml & "<tr><td>Distribui&ccedil;&atilde;o:</td><td class=""dados"">" & strDist & "</td>"
-            strHtml = strHtml & "<td rowspan=""5""><form id=""form2"" name=""form2"" method=""post"" action="""">"
-            strHtml = strHtml & "<label> Valores: <select name=""select"" size=""4"">"
-            'verifica os dados sobre os Elementos
-            If strMaxElem = "" Then
-                intMax = 0
-                intMin = 99999999
-            End If
-            For intI = 0 To ConvStrVetor(objRepeteSessao.objProg4.ListaValoresPrograma).Count - 1
-                intValor = ConvStrVetor(objRepeteSessao.objProg4.ListaValoresPrograma)(intI)
-                ' Option values here are 1-based positions, so list 5, 12 gives options valued "1"
-                ' and "2" that display 5 and 12.
-                strHtml = strHtml & "<option value=""" & (intI + 1).ToString & """>" & intValor.ToString & "</option> "
-                If strMaxElem = "" Then
-                    If Not intMax > intValor Then
-                        intMax = intValor
-                    End If
-                    If intMin > intValor Then
-                        intMin = intValor
-                    End If
-                End If
-            Next
-            strHtml = strHtml & "</select></label></form></td></tr>"
-            If strMaxElem = "" Then
-                strMaxElem = intMax.ToString
-                strMinElem = intMin.ToString
-            End If
-            strHtml = strHtml & "<tr><td>Valor M&eacute;dio </td><td class=""dados"">" & strAvg & " </td></tr>"
-            strHtml = strHtml & "<tr><td>Valor M&aacute;ximo: </td><td class=""dados"">" & strMaxElem & "</td></tr>"
-            ' This row is left open with <tr>, and the next line supplies its cells.
-            strHtml = strHtml & "<tr><td>Valor M&iacute;nimo: </td><td class=""dados"">" & strMinElem & "</td></tr><tr>"
-            strHtml = strHtml & "<td>N&uacute;mero Elementos: </td><td class=""dados"">" & strNElem & "</td></tr>"
         End If
         ' Closes the schedule table before the layout table starts.
         strHtml = strHtml & "</table>"
