@@ -403,8 +403,8 @@ Partial Public Class frmAnalise
     End Sub
     ''' <summary>
     ''' Builds one row per component segment, closed at each 12/15/16/17 record and stamped with
-    ''' that record's time. VetorCount is not used as a bound. The loop relies on a 15, 16 or 17 row
-    ''' to stop, and that row's segment is emitted before stopping.
+    ''' that record's time. The loop stops at the first 15, 16 or 17 row, or after VetorCount rows,
+    ''' and that row's segment is emitted before stopping.
     ''' </summary>
     Private Sub MontaTabelaComponenteLinha(DivisaoLinha%, RespostaConsumacao As Boolean, Custo1#, Custo2#, IncPontos1#,
                                            IncPontos2#, blnTipoPOntos As Boolean, VetorCount%, SequenciaComp() As String)
@@ -425,7 +425,7 @@ Partial Public Class frmAnalise
         blnContinua = True
         intLinha = 0
         Dim douTotResp, douTotReforco, douTotRepConsumacao, douTotalRecConsumacao, douTotalCusto, douTotalPontos As Double
-        Do While blnContinua
+        Do While blnContinua And intLinha < VetorCount
             Select Case CInt(VetorDados(intLinha, 0))
                 Case 4 'COMPONENTE PURO
                     intControleArrayprogama2 += 1
@@ -553,10 +553,9 @@ Partial Public Class frmAnalise
                 End If
             Next
         End If
-        ' Points in this total use plain ToString, not the currency format used in the segment
-        ' rows.
+        ' Points in this total use the same format as the segment rows.
         strComuns = {"TOTAL", douTotResp.ToString, douTotReforco.ToString, douTotRepConsumacao.ToString,
-                     douTotalRecConsumacao.ToString, douTotalCusto.ToString, douTotalPontos.ToString}
+                     douTotalRecConsumacao.ToString, douTotalCusto.ToString, If(blnTipoPOntos, Format(douTotalPontos, "c"), douTotalPontos.ToString)}
         dtgridTabela.Rows.Add(strComuns)
     End Sub
 #End Region
