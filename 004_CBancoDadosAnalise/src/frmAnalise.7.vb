@@ -105,8 +105,8 @@ Partial Public Class frmAnalise
                             If blnContador Then
                                 ' This looks ahead from the next row to the first code 7, 6, 12,
                                 ' 15, 16 or 17. An 18 met on the way means this end of variation
-                                ' is not marked as reinforced. Every scanned row must hold a
-                                ' numeric code and a stop code must come before the last row,
+                                ' is not marked as reinforced. Rows without a numeric code are
+                                ' skipped, and a stop code must come before the last row,
                                 ' otherwise the exception ends the whole pass in the Catch below.
                                 j2 = intCont + 1
                                 ' Only the first end of variation after the start or after an
@@ -116,9 +116,9 @@ Partial Public Class frmAnalise
                                     blnTemporizado = True
                                 End If
                                 'armazena o counter até encontrar o tempo que é muito próximo ao fim de sessão
-                                Do Until CInt(VetorDados(j2, 0)) = 7 Or CInt(VetorDados(j2, 0)) = 6 Or CInt(VetorDados(j2, 0)) = 12 Or CInt(VetorDados(j2, 0)) = 15 Or CInt(VetorDados(j2, 0)) = 16 _
-                            Or CInt(VetorDados(j2, 0)) = 17  'procura pelo evento elogio
-                                    If CInt(VetorDados(j2, 0)) = 18 Then
+                                Do Until IsNumeric(VetorDados(j2, 0)) AndAlso (CInt(VetorDados(j2, 0)) = 7 Or CInt(VetorDados(j2, 0)) = 6 Or CInt(VetorDados(j2, 0)) = 12 Or CInt(VetorDados(j2, 0)) = 15 Or CInt(VetorDados(j2, 0)) = 16 _
+                            Or CInt(VetorDados(j2, 0)) = 17)  'procura pelo evento elogio
+                                    If IsNumeric(VetorDados(j2, 0)) AndAlso CInt(VetorDados(j2, 0)) = 18 Then
                                         blnTemporizado = False
                                     End If
                                     j2 = j2 + 1
@@ -140,9 +140,9 @@ Partial Public Class frmAnalise
                                 ' as an ordinary one.
                                 j2 = intCont + 1
                                 'armazena o counter até encontrar o tempo que é muito próximo ao fim de sessão
-                                Do Until CInt(VetorDados(j2, 0)) = 7 Or CInt(VetorDados(j2, 0)) = 9 Or CInt(VetorDados(j2, 0)) = 12 Or CInt(VetorDados(j2, 0)) = 15 Or CInt(VetorDados(j2, 0)) = 16 _
-                                Or CInt(VetorDados(j2, 0)) = 17  'procura pelo evento elogio
-                                    If CInt(VetorDados(j2, 0)) = 18 Then
+                                Do Until IsNumeric(VetorDados(j2, 0)) AndAlso (CInt(VetorDados(j2, 0)) = 7 Or CInt(VetorDados(j2, 0)) = 9 Or CInt(VetorDados(j2, 0)) = 12 Or CInt(VetorDados(j2, 0)) = 15 Or CInt(VetorDados(j2, 0)) = 16 _
+                                Or CInt(VetorDados(j2, 0)) = 17)  'procura pelo evento elogio
+                                    If IsNumeric(VetorDados(j2, 0)) AndAlso CInt(VetorDados(j2, 0)) = 18 Then
                                         blnClickDir = False
                                     End If
                                     j2 = j2 + 1
@@ -564,6 +564,7 @@ Partial Public Class frmAnalise
         objexp.txtName.Text = Me.Text & "[table]"
         objexp.DataGrid = dtgridTabela
         objexp.ShowDialog()
+        objexp.Dispose()
     End Sub
     Private Sub btnExpTxtIRT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpTxtIRT.Click
 
@@ -571,6 +572,7 @@ Partial Public Class frmAnalise
         objexp.txtName.Text = Me.Text & "[IRT]"
         objexp.DataGrid = dtgridIRT
         objexp.ShowDialog()
+        objexp.Dispose()
     End Sub
     Private Sub btnExpTxtIRI_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExpTxtIRI.Click
 
@@ -578,6 +580,7 @@ Partial Public Class frmAnalise
         objexp.txtName.Text = Me.Text & "[IRI]"
         objexp.DataGrid = dtgridIRI
         objexp.ShowDialog()
+        objexp.Dispose()
     End Sub
     '-----------------------------------------------------------------------
     'CONVERTE VETOR STR EM ARRAY LIST
