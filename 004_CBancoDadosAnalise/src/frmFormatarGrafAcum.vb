@@ -29,6 +29,7 @@ Public Class frmFormatarGrafAcum
     Private intTempoAlterado As Integer
 
     Private cdsLineStyle As DataVisualization.Charting.ChartDashStyle
+    Private cdsLineStyleAceito As DataVisualization.Charting.ChartDashStyle
     Public Property HabilitaTituloEixoX() As Boolean
         Get
             Return blnTituloEixoX
@@ -167,6 +168,7 @@ Public Class frmFormatarGrafAcum
                     cbLineStyle.SelectedIndex = 5
             End Select
             cdsLineStyle = linestyle
+            cdsLineStyleAceito = linestyle
         End Set
 
     End Property
@@ -183,6 +185,28 @@ Public Class frmFormatarGrafAcum
         Dim mens As String = ""
 
         Try
+            ' The text fields are converted before any field changes, so an empty or non-numeric
+            ' entry, or an overflow, leaves every field as it was.
+            Dim respMax As Integer = txtBoxRetornaResp.Text
+            Dim incTempo As Integer = txtIncMarcaTempo.Text
+            Dim novaDur As Integer = 0
+
+            ' A result of 0 means the session duration is not extended. intTempoAlterado is read
+            ' rather than the text because it is refreshed on Enter and Validated, and clicking
+            ' Aceitar moves focus so Validated runs first.
+            If txtBoxDurSessao.Text <> "" Then
+                If intTempoAlterado >= intDurSessaoMin Then
+                    ' The typed minutes become milliseconds, e.g. 10 gives 600000. Above 35791
+                    ' minutes the Integer product overflows and the Catch below handles it.
+                    novaDur = intTempoAlterado * 60000
+                Else
+                    novaDur = 0
+                End If
+
+            Else
+                novaDur = 0
+            End If
+
             intLarguraLinha = Convert.ToInt32(NumUpDownLargura.Value)
             blnTituloEixoX = ckbTituloEixoX.Checked
 
@@ -208,9 +232,8 @@ Public Class frmFormatarGrafAcum
 
             blnMarcaReforco = ckbMarcaRef.Checked
 
-            ' Implicit string-to-Integer conversion; empty or non-numeric text throws here. The
-            ' fields assigned above keep their new values, while those below keep their old ones.
-            intRespMax = txtBoxRetornaResp.Text
+            ' Converted at the top of the Try; empty or non-numeric text throws there.
+            intRespMax = respMax
 
             ' These indexes must follow the order of cbLineStyle.Items in the designer. The same
             ' mapping is repeated in EstiloLinhaTempo, cbLineStyle_SelectedIndexChanged and Load.
@@ -238,29 +261,20 @@ Public Class frmFormatarGrafAcum
                 cdsLineStyle = ChartDashStyle.NotSet
             End If
 
-            ' Same implicit conversion as RespostasMaximoY; it throws on empty or non-numeric
-            ' text.
-            intIncrementoTempo = txtIncMarcaTempo.Text
+            ' Converted at the top of the Try, like RespostasMaximoY.
+            intIncrementoTempo = incTempo
 
-            ' A result of 0 means the session duration is not extended. intTempoAlterado is read
-            ' rather than the text because it is refreshed on Enter and Validated, and clicking
-            ' Aceitar moves focus so Validated runs first.
-            If txtBoxDurSessao.Text <> "" Then
-                If intTempoAlterado >= intDurSessaoMin Then
-                    ' The typed minutes become milliseconds, e.g. 10 gives 600000. Above 35791
-                    ' minutes the Integer product overflows and the Catch below handles it.
-                    intNovaDurSessao = intTempoAlterado * 60000
-                Else
-                    intNovaDurSessao = 0
-                End If
+            intNovaDurSessao = novaDur
 
-            Else
-                intNovaDurSessao = 0
+            If mens <> "" Then
+                MessageBox.Show(mens)
+                Exit Sub
             End If
 
+            cdsLineStyleAceito = cdsLineStyle
             Me.Close()
-        Catch
-            MessageBox.Show("Error")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -291,6 +305,7 @@ Public Class frmFormatarGrafAcum
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        cdsLineStyle = cdsLineStyleAceito
         Me.Close()
     End Sub
 
@@ -343,8 +358,12 @@ Public Class frmFormatarGrafAcum
     End Sub
 
     Private Sub txtBoxDurSessao_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBoxDurSessao.Validated
-        ' The text must hold an integer because the conversion is implicit.
-        intTempoAlterado = txtBoxDurSessao.Text
+        ' The conversion is implicit; text that is not an integer counts as 0.
+        Try
+            intTempoAlterado = txtBoxDurSessao.Text
+        Catch ex As Exception
+            intTempoAlterado = 0
+        End Try
 
     End Sub
 
@@ -355,7 +374,11 @@ Public Class frmFormatarGrafAcum
     End Sub
 
     Private Sub txtBoxDurSessao_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBoxDurSessao.Enter
-        intTempoAlterado = txtBoxDurSessao.Text
+        Try
+            intTempoAlterado = txtBoxDurSessao.Text
+        Catch ex As Exception
+            intTempoAlterado = 0
+        End Try
     End Sub
 
 
