@@ -99,6 +99,9 @@ Public Class CBusca
         Catch ex As Exception
             MsgBox("Erro " + vbNewLine _
                 + ex.ToString(), MsgBoxStyle.Critical, "Erro")
+        Finally
+            If resultado IsNot Nothing Then resultado.Close()
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
     End Sub
     
@@ -159,6 +162,9 @@ Public Class CBusca
         Catch ex As Exception
             MsgBox("Erro " + vbNewLine _
                     + ex.ToString(), MsgBoxStyle.Critical, "Erro")
+        Finally
+            If resultado IsNot Nothing Then resultado.Close()
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
     End Sub
 
