@@ -545,14 +545,18 @@ Public Class CCfgSessao
                 myCommand.Parameters.AddWithValue("@coleta", intColeta)
                 myCommand.CommandText = strSql
                 myConn.Open()
-                myCommand.ExecuteNonQuery()
-                myConn.Close()
+                Try
+                    myCommand.ExecuteNonQuery()
+                Finally
+                    myConn.Close()
+                End Try
                 myCommand = Nothing
                 myConn = Nothing
                 myReader = Nothing
             Catch ex As Exception
-                ' Failures here are shown in a message box only; Erro and MensagemErro are not
-                ' updated.
+                ' Failures here are shown in a message box and recorded in Erro and MensagemErro.
+                blnErro = True
+                strErro = ex.ToString
                 MsgBox("Erro - Cadastro Configuracao Sessao " + vbNewLine + ex.ToString, MsgBoxStyle.Critical, "Erro")
             End Try
         Else
@@ -631,8 +635,8 @@ Public Class CCfgSessao
                 DELETASeqComp(intidcfgSessaoDelete)
             End If
         Catch ex As Exception
-            ' This is the only place that sets Erro. Nothing in this class sets it back to False,
-            ' so it stays True for the rest of the object's life.
+            ' Nothing in this class sets Erro back to False, so it stays True for the rest of the
+            ' object's life.
             blnErro = True
             strErro = ex.ToString
             MsgBox("Erro Exist Cfg Sessao " + vbNewLine + ex.ToString, MsgBoxStyle.Critical, "Erro")
@@ -720,8 +724,8 @@ Public Class CCfgSessao
     ''' already exists for that session.
     ''' </summary>
     Public Sub CadastroProgramasSessao()
-        ' ExistCadProgSessao also returns False when its query throws, so a failed lookup leads to
-        ' an insert attempt here.
+        ' ExistCadProgSessao returns True and sets Erro when its query throws, so a failed lookup
+        ' does not lead to an insert attempt here.
         If ExistCadProgSessao() = False Then
             Dim myConn As New System.Data.OleDb.OleDbConnection
             myConn.ConnectionString = strConn
@@ -804,9 +808,9 @@ Public Class CCfgSessao
         Try
             Dim myReader As System.Data.OleDb.OleDbDataReader
             myConn.Close()
-            ' Text columns are compared with LIKE, so a value holding LIKE wildcard characters can
-            ' match other rows than an exact comparison would. Numeric and boolean columns use =.
-            strSql = "SELECT * FROM table_cfgprog WHERE (idcfgSessao_cfgprog = @idcfgSessao) and (comp_cfgprog = @comp) and (programa_cfgprog = @programa) and (valor_cfgprog like @valor) and (listavalores_cfgprog like @listavalores) and (corfundo_cfgprog like @corfundo) and (coroperandum_cfgprog like @coroperandum) and (painelpontos_cfgprog = @painelpontos) and (corfundopontos_cfgprog like @corfundopontos) and (corfontepontos_cfgprog like @corfontepontos) and (custoresposta_cfgprog = @custoresposta) and (instrucao_cfgprog = @instrucao) and (corfundoInstrucao_cfgprog like @corfundoInstrucao) and (corfonteinstrucao_cfgprog like @corfonteinstrucao) and (textoInstrucao_cfgprog like @textoInstrucao) and (chrono_cfgprog = @chrono) and (manteroperandum_cfgprog = @manteroperandum) and (tempolimiterc_cfgprog = @tempolimiterc) and (tipopontos_cfgprog = @tipopontos) and (incrementopontos_cfgprog = @incrementopontos) and (limitedhold_cfgprog = @limitedhold) and (listaimagens_cfgprog like @listaimagens) and (respconsumacao_cfgprog = @respconsumacao)"
+            ' Every column is compared with =, so a text holding LIKE wildcard characters matches
+            ' only itself.
+            strSql = "SELECT * FROM table_cfgprog WHERE (idcfgSessao_cfgprog = @idcfgSessao) and (comp_cfgprog = @comp) and (programa_cfgprog = @programa) and (valor_cfgprog = @valor) and (listavalores_cfgprog = @listavalores) and (corfundo_cfgprog = @corfundo) and (coroperandum_cfgprog = @coroperandum) and (painelpontos_cfgprog = @painelpontos) and (corfundopontos_cfgprog = @corfundopontos) and (corfontepontos_cfgprog = @corfontepontos) and (custoresposta_cfgprog = @custoresposta) and (instrucao_cfgprog = @instrucao) and (corfundoInstrucao_cfgprog = @corfundoInstrucao) and (corfonteinstrucao_cfgprog = @corfonteinstrucao) and (textoInstrucao_cfgprog = @textoInstrucao) and (chrono_cfgprog = @chrono) and (manteroperandum_cfgprog = @manteroperandum) and (tempolimiterc_cfgprog = @tempolimiterc) and (tipopontos_cfgprog = @tipopontos) and (incrementopontos_cfgprog = @incrementopontos) and (limitedhold_cfgprog = @limitedhold) and (listaimagens_cfgprog = @listaimagens) and (respconsumacao_cfgprog = @respconsumacao)"
             If strValorProg = Nothing Then
                 strValorProg = ""
             End If
@@ -861,8 +865,12 @@ Public Class CCfgSessao
             End If
 
         Catch ex As Exception
-            ' Any error is reported as not found, with no message and no error flag.
-            Return False
+            ' Any error closes the connection, sets Erro and returns True, so no insert follows
+            ' an unchecked lookup.
+            myConn.Close()
+            blnErro = True
+            strErro = ex.ToString
+            Return True
         End Try
 
     End Function
@@ -947,9 +955,11 @@ Public Class CCfgSessao
                 Return False
             End If
         Catch ex As Exception
-            ' Any error is reported as not found, so CadastroSequenciaComponentes then tries to
-            ' insert.
-            Return False
+            ' Any error sets Erro and returns True, so CadastroSequenciaComponentes does not
+            ' insert after an unchecked lookup.
+            blnErro = True
+            strErro = ex.ToString
+            Return True
         End Try
 
     End Function
@@ -1003,7 +1013,7 @@ Public Class CCfgSessao
             Dim myConn As New System.Data.OleDb.OleDbConnection
             myConn.ConnectionString = strConn
             Dim myCommand As System.Data.OleDb.OleDbCommand = myConn.CreateCommand
-            strSql = "SELECT * FROM table_instrucao WHERE (corfundo_inst like @corfundo) and (cortexto_inst like @cortexto) and (texto_inst like @texto)"
+            strSql = "SELECT * FROM table_instrucao WHERE (corfundo_inst = @corfundo) and (cortexto_inst = @cortexto) and (texto_inst = @texto)"
             myCommand.Parameters.Clear()
             myCommand.Parameters.AddWithValue("@corfundo", corfundo)
             myCommand.Parameters.AddWithValue("@cortexto", cortexto)
