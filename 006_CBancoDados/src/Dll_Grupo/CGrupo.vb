@@ -60,11 +60,11 @@ Public Class CGrupo
     '--------------------------------------------- Grupo --------------------------------------------'
 
     Public Sub CadastraGrupo()
+        Dim Conn As New OleDb.OleDbConnection
         Try
 
             If ExistCadastro() = False Then 'Verifica se já existe um grupo com esse nome no projeto
 
-                Dim Conn As New OleDb.OleDbConnection
                 Conn.ConnectionString = strConn
                 Dim cmd As OleDb.OleDbCommand = Conn.CreateCommand
 
@@ -108,6 +108,8 @@ Public Class CGrupo
             blnErro = True
             strErro = ex.ToString
             MsgBox("Erro " + Chr(13) + Chr(10) + ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            Conn.Close()
         End Try
     End Sub
 
@@ -119,7 +121,7 @@ Public Class CGrupo
             Dim DataVerifica As OleDb.OleDbDataReader
 
             '-- select
-            strSql = "SELECT * FROM table_grupo WHERE (idproj_grupo = @idProj) and (nick_grupo like @nick)"
+            strSql = "SELECT * FROM table_grupo WHERE (idproj_grupo = @idProj) and (nick_grupo = @nick)"
             cmdVerifica.Parameters.AddWithValue("@idproj", intIDProj)
             cmdVerifica.Parameters.AddWithValue("@nick", strNome)
             cmdVerifica.CommandText = strSql
@@ -143,7 +145,7 @@ Public Class CGrupo
         Catch ex As Exception
             blnErro = True
             strErro = ex.ToString
-            Return False
+            Return True
         End Try
     End Function
 
@@ -249,6 +251,8 @@ Public Class CGrupoEdit
 
         Catch ex As Exception
             MsgBox("Erro " + Chr(13) + Chr(10) + ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            If ConnGrupo IsNot Nothing Then ConnGrupo.Close()
         End Try
     End Sub
 
@@ -259,7 +263,7 @@ Public Class CGrupoEdit
         Dim cmdGrupoValidacao As OleDb.OleDbCommand = ConnGrupoValidacao.CreateCommand
 
         Try
-            strSql = "SELECT * FROM table_grupo WHERE id_grupo <> @id and nick_grupo like @nome and idproj_grupo = (SELECT idproj_grupo FROM table_grupo WHERE id_grupo = @idgrupo)"
+            strSql = "SELECT * FROM table_grupo WHERE id_grupo <> @id and nick_grupo = @nome and idproj_grupo = (SELECT idproj_grupo FROM table_grupo WHERE id_grupo = @idgrupo)"
 
             cmdGrupoValidacao.Parameters.Clear()
             cmdGrupoValidacao.Parameters.AddWithValue("@id", intId)
@@ -292,7 +296,7 @@ Public Class CGrupoEdit
 
             Return False
         Catch ex As Exception
-            Return False
+            Return True
         End Try
 
     End Function
