@@ -137,8 +137,8 @@ Public Class CInfoPrograma
             intPrograma = Value
             'Carrega abreviatura e nome do programa do id passado
             If intPrograma > 0 Then
+                Dim ocon As New OleDbConnection
                 Try
-                    Dim ocon As New OleDbConnection
                     ocon.ConnectionString = strConn
                     Dim ocmd As OleDbCommand
                     ocmd = ocon.CreateCommand
@@ -159,6 +159,8 @@ Public Class CInfoPrograma
                     ocon.Close()
                 Catch ex As Exception
                     MsgBox("Erro ao CARREGAR VALORES DO PROGRAMA COMPLEXO." & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+                Finally
+                    ocon.Close()
                 End Try
             End If
         End Set
