@@ -207,10 +207,13 @@ Public Class CParticipante
                 comando.CommandText = strSql
                 'Abre Conexão com o Banco de Dados
                 conexao.Open()
-                'execução do comando sql parametrizado
-                comando.ExecuteNonQuery()
-                'Fechar Conexão
-                conexao.Close()
+                Try
+                    'execução do comando sql parametrizado
+                    comando.ExecuteNonQuery()
+                Finally
+                    'Fechar Conexão
+                    conexao.Close()
+                End Try
                 comando = Nothing
                 conexao = Nothing
                 resultado = Nothing
@@ -241,9 +244,9 @@ Public Class CParticipante
             'Criar Comando
             comando = conexao.CreateCommand()
             ' Duplicates are checked only within the same group, so the same nick can exist in
-            ' another group. The nick goes to LIKE as given, so wildcard characters in it act as a
-            ' pattern.
-            strSql = "SELECT * FROM table_participante WHERE (idgrupo_part = @idGrupo) and (nick_part like @nick)"
+            ' another group. The nick is compared as given, so wildcard characters in it match only
+            ' themselves.
+            strSql = "SELECT * FROM table_participante WHERE (idgrupo_part = @idGrupo) and (nick_part = @nick)"
             With comando
                 'Efetuar Leitura dos Dados do Participante Selecionado
                 .Parameters.Clear()
@@ -380,18 +383,21 @@ Public Class CParticipante
             comando.CommandText = strSql
             'Abre Conexão
             conexao.Open()
-            'Lê dados
-            resultado = comando.ExecuteReader
-            'Executa
-            lstDados.Clear()
-            While resultado.Read = True
-                'popula o combo
-                lstDados.Add(resultado(0).ToString, FormatDateTime(resultado.GetDateTime(2), DateFormat.ShortDate) + " - " & resultado(3).ToString)
-            End While
-            'Desativar comando
-            comando.Cancel()
-            conexao.Close()
-            resultado.Close()
+            Try
+                'Lê dados
+                resultado = comando.ExecuteReader
+                'Executa
+                lstDados.Clear()
+                While resultado.Read = True
+                    'popula o combo
+                    lstDados.Add(resultado(0).ToString, FormatDateTime(resultado.GetDateTime(2), DateFormat.ShortDate) + " - " & resultado(3).ToString)
+                End While
+            Finally
+                'Desativar comando
+                comando.Cancel()
+                If resultado IsNot Nothing Then resultado.Close()
+                conexao.Close()
+            End Try
             conexao = Nothing
             comando = Nothing
             resultado = Nothing
