@@ -173,15 +173,14 @@ Public Class CParticipanteEdit
                 strNick = resultado.GetString(2)
                 strNome = resultado.GetString(3)
                 blnGenero = resultado.GetBoolean(4)
-                ' A NULL in any of these text columns or in the date makes the Get call throw. The
-                ' Catch then returns False, so such a participant looks the same as one that was
-                ' not found.
-                strTelefone = resultado.GetString(5)
-                strCelular = resultado.GetString(6)
-                strEmail = resultado.GetString(7)
-                dtDataNascimento = resultado.GetDateTime(8)
-                strCurso = resultado.GetString(9)
-                strAnoCurso = resultado.GetString(10)
+                ' A NULL in any of these text columns loads as empty text, and a NULL date loads
+                ' as 1/1/1900, the date the import gives a missing birth date.
+                strTelefone = If(resultado.IsDBNull(5), "", resultado.GetString(5))
+                strCelular = If(resultado.IsDBNull(6), "", resultado.GetString(6))
+                strEmail = If(resultado.IsDBNull(7), "", resultado.GetString(7))
+                dtDataNascimento = If(resultado.IsDBNull(8), #1/1/1900#, resultado.GetDateTime(8))
+                strCurso = If(resultado.IsDBNull(9), "", resultado.GetString(9))
+                strAnoCurso = If(resultado.IsDBNull(10), "", resultado.GetString(10))
                 'Desligar Sql e Fechar Conexão
                 comando.Cancel()
                 conexao.Close()
@@ -201,7 +200,11 @@ Public Class CParticipanteEdit
                 Return False
             End If
         Catch ex As Exception
-            ' Any error returns False, the same as a missing id.
+            If resultado IsNot Nothing Then resultado.Close()
+            If conexao IsNot Nothing Then conexao.Close()
+            ' Any error is shown and returns False.
+            MsgBox("Erro " + vbNewLine _
+                   + ex.ToString(), MsgBoxStyle.Critical, "Erro")
             Return False
         End Try
     End Function
@@ -256,6 +259,7 @@ Public Class CParticipanteEdit
             'caso funcione, mensagem na tela informo que o cadastro foi realizado com sucesso
             MsgBox("Registro Alterado com sucesso !", MsgBoxStyle.Information, "Participante Cadastrado")
         Catch ex As Exception
+            If conexao IsNot Nothing Then conexao.Close()
             MsgBox("Erro " + vbNewLine _
                    + ex.ToString(), MsgBoxStyle.Critical, "Erro")
         End Try
@@ -279,7 +283,7 @@ Public Class CParticipanteEdit
             comando = conexao.CreateCommand()
             ' Leaving out the participant's own id lets it keep its nick without counting as a
             ' duplicate. The check is limited to one group.
-            strSql = "SELECT * FROM table_participante WHERE (id_part <> @id) and (idgrupo_part = @idGrupo) and (nick_part like @nick)"
+            strSql = "SELECT * FROM table_participante WHERE (id_part <> @id) and (idgrupo_part = @idGrupo) and (nick_part = @nick)"
             With comando
                 'Efetuar Leitura dos Dados do Participante Selecionado
                 .Parameters.Clear()
@@ -314,8 +318,10 @@ Public Class CParticipanteEdit
                 Return False
             End If
         Catch ex As Exception
-            ' An error returns False, which reads as "no duplicate".
-            Return False
+            If resultado IsNot Nothing Then resultado.Close()
+            If conexao IsNot Nothing Then conexao.Close()
+            ' An error returns True, so the nick is not taken as free.
+            Return True
         End Try
     End Function
 #End Region
