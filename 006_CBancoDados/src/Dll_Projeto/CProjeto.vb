@@ -146,11 +146,11 @@ Public Class CProjeto
         ' it. The inserts run on separate connections with no transaction, so a failure after the
         ' first one leaves a project without a link row. Errors only reach a message box, and the
         ' caller gets no result telling success from failure.
+        Dim objConnection As New OleDbConnection
+        objConnection.ConnectionString = strConn
+        Dim objConnection2 As New OleDbConnection
+        objConnection2.ConnectionString = strConn
         Try
-            Dim objConnection As New OleDbConnection
-            objConnection.ConnectionString = strConn
-            Dim objConnection2 As New OleDbConnection
-            objConnection2.ConnectionString = strConn
             Dim objCommand As OleDbCommand = objConnection.CreateCommand()
             Dim objCommand2 As OleDbCommand = objConnection2.CreateCommand()
 
@@ -230,6 +230,8 @@ Public Class CProjeto
             If blnmsg = True Then MsgBox("Projeto: " & strTituloProj & vbCrLf & " Cadastrado com sucesso!", vbOKOnly + vbInformation, "Incluindo registros")
 
         Catch ex As Exception
+            objConnection.Close()
+            objConnection2.Close()
             MsgBox("Erro " & vbCrLf & ex.ToString, vbOKOnly + vbCritical, "Erro")
         End Try
 
@@ -244,8 +246,7 @@ Public Class CProjeto
 
     'Metódo para verificação de titulo e existência
     Public Function ExisteTituloProj() As Boolean
-        ' Looks up a project by title with LIKE, so the title acts as a pattern and wildcard
-        ' characters in it can match other titles. On a match, the first row in title order is
+        ' Looks up a project by its exact title. On a match, the first row in title order is
         ' loaded into all fields, and the stored spelling replaces TituloProjeto. Returns False
         ' both for no match and for any error. That includes a null text column, because GetString
         ' then throws.
@@ -255,7 +256,7 @@ Public Class CProjeto
         Try
             'Para leitura: Define a consulta que será utilizada
 
-            strSql = "SELECT * FROM table_projeto WHERE Titulo_proj like @titulo ORDER BY Titulo_proj ASC"
+            strSql = "SELECT * FROM table_projeto WHERE Titulo_proj = @titulo ORDER BY Titulo_proj ASC"
             'Inicializando parametros 
             objCommand.Parameters.Clear()
             objCommand.Parameters.AddWithValue("@titulo", strTituloProj)
@@ -441,6 +442,8 @@ Public Class CProjeto
             End If
             xtrv.EndUpdate()
         Catch ex As Exception
+            objConnection.Close()
+            xtrv.EndUpdate()
             MsgBox("Erro " & vbCrLf & ex.ToString, vbOKOnly + vbCritical, "Erro")
         End Try
     End Sub
@@ -475,7 +478,7 @@ Public Class CProjeto
         End Try
     End Sub
     ''' <summary>
-    ''' Returns the ID of the first project whose title matches strTitulo with LIKE, and also stores
+    ''' Returns the ID of the first project whose title is strTitulo, and also stores
     ''' it in IDProj. Returns -1 both for no match and for any error.
     ''' </summary>
     Public Function BuscaIDProjeto(ByVal strTitulo As String) As Integer
@@ -484,7 +487,7 @@ Public Class CProjeto
         Dim objCommand As OleDbCommand = objConnection.CreateCommand()
         Try
             'Para leitura: Define a consulta que será utilizada
-            strSql = "SELECT * FROM table_projeto WHERE Titulo_proj like @Tituloproj ORDER BY Titulo_proj ASC"
+            strSql = "SELECT * FROM table_projeto WHERE Titulo_proj = @Tituloproj ORDER BY Titulo_proj ASC"
             'Inicializando parametros 
             objCommand.Parameters.Clear()
             objCommand.Parameters.AddWithValue("@Tituloproj", strTitulo)
@@ -546,6 +549,8 @@ Public Class CProjeto
         ' An unknown title yields -1, and the whole cascade then targets project ID -1.
         intidproj = BuscaIDProjeto(strTituloProj)
         lstryGrupo = ListaGrupoProj(intidproj)
+        ' A key that is not text marks a failed group lookup, so nothing is deleted.
+        If lstryGrupo.Count = 1 AndAlso TypeOf lstryGrupo.GetKey(0) Is Integer Then Exit Sub
         Try
             ' Keys are IDs stored as text, so SortedList iterates them in text order: "10" comes
             ' before "9". CInt turns each one back into a number. Order among siblings does not
