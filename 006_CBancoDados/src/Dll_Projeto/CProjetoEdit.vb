@@ -27,7 +27,7 @@ Public Class CProjetoEdit
     End Sub
 
     ''' <summary>
-    ''' Set by BuscaProjetoEdit. After an exception there, it keeps its previous value.
+    ''' Set by BuscaProjetoEdit. After an exception there, it is False.
     ''' </summary>
     Public Property ProjetoEncontrado() As Boolean
         Get
@@ -87,7 +87,7 @@ Public Class CProjetoEdit
         Dim resultado As OleDbDataReader
         ' Columns 1 to 4 are read by position as title, funding agency, description and
         ' registration date. A NULL in any of them makes the Get call throw; the error box shows
-        ' and ProjetoEncontrado keeps its previous value.
+        ' and ProjetoEncontrado is set to False.
         Try
             'fazer a consulta na base de dados
             strSql = "SELECT * FROM table_projeto WHERE ID_proj= @id"
@@ -119,6 +119,8 @@ Public Class CProjetoEdit
             comando = Nothing
             conexao = Nothing
         Catch ex As Exception
+            blnBusca = False
+            conexao.Close()
             MsgBox("Erro " + vbNewLine _
                    + ex.ToString(), MsgBoxStyle.Critical, "Erro")
         End Try
@@ -134,7 +136,7 @@ Public Class CProjetoEdit
         Dim resultado As OleDbDataReader
         Try
             'fazer a consulta na base de dados
-            strSql = "SELECT * FROM table_projeto WHERE ID_proj <> @id and Titulo_proj like @titulo"
+            strSql = "SELECT * FROM table_projeto WHERE ID_proj <> @id and Titulo_proj = @titulo"
             'Inserir parâmetros à estrutura SQL criada
             comando.Parameters.Clear()
             comando.Parameters.AddWithValue("@id", intId)
@@ -165,8 +167,9 @@ Public Class CProjetoEdit
                 Return False
             End If
         Catch ex As Exception
-            ' An error returns False, which reads as "title free".
-            Return False
+            ' An error returns True, so the title is not taken as free.
+            conexao.Close()
+            Return True
         End Try
 
     End Function
@@ -201,6 +204,7 @@ Public Class CProjetoEdit
             conexao = Nothing
             MsgBox("Projeto: " & strTituloProj & vbNewLine & " Alterado com sucesso!", MsgBoxStyle.Information, "Alteração")
         Catch ex As Exception
+            If conexao IsNot Nothing Then conexao.Close()
             MsgBox("Erro " + vbNewLine _
                    + ex.ToString(), MsgBoxStyle.Critical, "Erro")
         End Try
