@@ -137,6 +137,8 @@ Namespace Dll_RecuperaSenha
                 frmSenha = Nothing
             Catch ex As Exception
                 MsgBox("Erro " & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+            Finally
+                If conn IsNot Nothing Then conn.Close()
             End Try
         End Sub
 
@@ -177,8 +179,8 @@ Namespace Dll_RecuperaSenha
         End Sub
 
         Public Sub CadastroUser()
+            Dim conn As New OleDb.OleDbConnection
             Try
-                Dim conn As New OleDb.OleDbConnection
                 conn.ConnectionString = strConn
                 Dim command1 As OleDb.OleDbCommand = conn.CreateCommand
 
@@ -213,6 +215,8 @@ Namespace Dll_RecuperaSenha
                 conn.Close()
             Catch ex As Exception
                 MsgBox("Erro " & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+            Finally
+                conn.Close()
             End Try
         End Sub
 
@@ -229,12 +233,16 @@ Namespace Dll_RecuperaSenha
             command1.Parameters.AddWithValue("@senha", senha)
             command1.Parameters.AddWithValue("@acesso", acesso)
             conn.Open()
-            Dim readerUserAdd As OleDb.OleDbDataReader = command1.ExecuteReader()
-            If readerUserAdd.Read() Then
-                Return True
-            Else
-                Return False
-            End If
+            Try
+                Dim readerUserAdd As OleDb.OleDbDataReader = command1.ExecuteReader()
+                If readerUserAdd.Read() Then
+                    Return True
+                Else
+                    Return False
+                End If
+            Finally
+                conn.Close()
+            End Try
         End Function
 
         Public Sub CadastraUserProj(ByVal IDProj As Integer, ByVal IDUSer As Integer)
