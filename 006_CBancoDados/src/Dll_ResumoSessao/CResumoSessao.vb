@@ -203,8 +203,8 @@ Namespace Dll_ResumoSessao
         End Property
 
         Public Sub BuscaRepeteSessao(ByVal idSessao As Integer)
+            Dim conn As New OleDb.OleDbConnection
             Try
-                Dim conn As New OleDb.OleDbConnection
                 conn.ConnectionString = strConn
                 Dim command1 As OleDb.OleDbCommand = conn.CreateCommand
                 Dim command2 As OleDb.OleDbCommand = conn.CreateCommand
@@ -249,6 +249,9 @@ Namespace Dll_ResumoSessao
                         MyDatareader.Close()
                         command2.Cancel()
                     End If
+                    conn.Close()
+                Else
+                    readerRepetirSessao.Close()
                     conn.Close()
                 End If
 
@@ -310,6 +313,8 @@ Namespace Dll_ResumoSessao
 
             Catch ex As Exception
                 MsgBox("Não foi possível acessar a Sessão selecionada." & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Erro")
+            Finally
+                conn.Close()
             End Try
         End Sub
 
@@ -346,8 +351,8 @@ Namespace Dll_ResumoSessao
 
         Private Sub CarregaValoresProgComplexo(ByVal intIDSessao As Integer)
             'Recuperando os valores da TABELA SEQCOMP
+            Dim conn As New OleDb.OleDbConnection
             Try
-                Dim conn As New OleDb.OleDbConnection
                 conn.ConnectionString = strConn
                 Dim command As OleDb.OleDbCommand = conn.CreateCommand
 
@@ -373,12 +378,13 @@ Namespace Dll_ResumoSessao
 
             Catch ex As Exception
                 MsgBox("Erro ao CARREGAR VALORES DO PROGRAMA COMPLEXO." & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+            Finally
+                conn.Close()
             End Try
         End Sub
 
         Public Sub CadastraSessao(ByVal id As Integer)
             Dim objCadSessao As New CCfgSessao
-            Dim intIDcfgSessao As Integer
 
 
             'Carrega o objCFGSESSAO com os valores selecionados no Operandum
@@ -411,38 +417,42 @@ Namespace Dll_ResumoSessao
             command.Parameters.AddWithValue("@id", id)
             command.CommandText = strSql
             conn.Open()
-            Dim MyDatareader As OleDb.OleDbDataReader = command.ExecuteReader()
-            While MyDatareader.Read
-                '@IDcfgSessao_cfgprog, @Identifica_comp_cfgprog, @Prog_cfgprog, @ValoresPrograma, @ListaValores
-                objCadSessao.Componente = MyDatareader.GetInt32(2)
-                objCadSessao.Programa = MyDatareader.GetInt32(3)
-                objCadSessao.ValoresPrograma = MyDatareader.GetString(4)
-                objCadSessao.ListaValoresPrograma = MyDatareader.GetString(5)
-                objCadSessao.CorFundoSessao = MyDatareader.GetString(6)
-                objCadSessao.CorOperandum = MyDatareader.GetString(7)
-                objCadSessao.PainelPontos = MyDatareader.GetBoolean(8)
-                objCadSessao.CorPainelPontos = MyDatareader.GetString(9)
-                objCadSessao.CorFontePainelPontos = MyDatareader.GetString(10)
-                objCadSessao.CustoResposta = MyDatareader.GetDouble(11)
-                objCadSessao.Instrucao = MyDatareader.GetBoolean(12)
-                objCadSessao.CorPainelInstrucao = MyDatareader.GetString(13)
-                objCadSessao.CorFontePainelInstrucao = MyDatareader.GetString(14)
-                objCadSessao.TextoInstrucao = MyDatareader.GetString(15)
-                objCadSessao.ContinuaCronometro = MyDatareader.GetBoolean(16)
-                'Reforçamento Contínuo
-                objCadSessao.ManterOperandumRC = MyDatareader.GetBoolean(17)
-                objCadSessao.TempoLimiteRC = MyDatareader.GetInt32(18)
-                'Razão Progressiva
-                objCadSessao.TipoPontos = MyDatareader.GetBoolean(19)
-                objCadSessao.IncCadaReforco = MyDatareader.GetDouble(20)
-                objCadSessao.LimitedHold = MyDatareader.GetInt32(21)
-                objCadSessao.ImagemRC = MyDatareader.GetString(22)
-                objCadSessao.RespConsumacao = MyDatareader.GetBoolean(23)
-                objCadSessao.CadastroProgramasSessao()
-            End While
-            MyDatareader.Close()
-            command.Cancel()
-            conn.Close()
+            Try
+                Dim MyDatareader As OleDb.OleDbDataReader = command.ExecuteReader()
+                While MyDatareader.Read
+                    '@IDcfgSessao_cfgprog, @Identifica_comp_cfgprog, @Prog_cfgprog, @ValoresPrograma, @ListaValores
+                    objCadSessao.Componente = MyDatareader.GetInt32(2)
+                    objCadSessao.Programa = MyDatareader.GetInt32(3)
+                    objCadSessao.ValoresPrograma = MyDatareader.GetString(4)
+                    objCadSessao.ListaValoresPrograma = MyDatareader.GetString(5)
+                    objCadSessao.CorFundoSessao = MyDatareader.GetString(6)
+                    objCadSessao.CorOperandum = MyDatareader.GetString(7)
+                    objCadSessao.PainelPontos = MyDatareader.GetBoolean(8)
+                    objCadSessao.CorPainelPontos = MyDatareader.GetString(9)
+                    objCadSessao.CorFontePainelPontos = MyDatareader.GetString(10)
+                    objCadSessao.CustoResposta = MyDatareader.GetDouble(11)
+                    objCadSessao.Instrucao = MyDatareader.GetBoolean(12)
+                    objCadSessao.CorPainelInstrucao = MyDatareader.GetString(13)
+                    objCadSessao.CorFontePainelInstrucao = MyDatareader.GetString(14)
+                    objCadSessao.TextoInstrucao = MyDatareader.GetString(15)
+                    objCadSessao.ContinuaCronometro = MyDatareader.GetBoolean(16)
+                    'Reforçamento Contínuo
+                    objCadSessao.ManterOperandumRC = MyDatareader.GetBoolean(17)
+                    objCadSessao.TempoLimiteRC = MyDatareader.GetInt32(18)
+                    'Razão Progressiva
+                    objCadSessao.TipoPontos = MyDatareader.GetBoolean(19)
+                    objCadSessao.IncCadaReforco = MyDatareader.GetDouble(20)
+                    objCadSessao.LimitedHold = MyDatareader.GetInt32(21)
+                    objCadSessao.ImagemRC = MyDatareader.GetString(22)
+                    objCadSessao.RespConsumacao = MyDatareader.GetBoolean(23)
+                    objCadSessao.CadastroProgramasSessao()
+                End While
+                MyDatareader.Close()
+                command.Cancel()
+                conn.Close()
+            Finally
+                conn.Close()
+            End Try
 
             'Define a Sequência de Apresentação dos Componentes: 2-Complexo ou 1-Discrim
             If objCadSessao.TipoPrograma >= 3 And Not (objCadSessao.TipoPrograma = 7) Then
