@@ -87,6 +87,8 @@ Public Class CUser
             strNomeUser = ""
             strEmailUser = ""
             strSenhaUser = ""
+            strUsuario = ""
+            strTelefoneuser = ""
             DtInscricaouser = Convert.ToDateTime("1/1/1900")
             Microsoft.VisualBasic.MsgBox("Logout realizado com sucesso! ", MsgBoxStyle.Information, "...::: Logout ::...")
         Catch ex As Exception
@@ -101,7 +103,7 @@ Public Class CUser
         Dim frm As New frmLogin
         Dim Conn As New OleDb.OleDbConnection
         Dim cmd As OleDb.OleDbCommand
-        Dim Dr As OleDb.OleDbDataReader
+        Dim Dr As OleDb.OleDbDataReader = Nothing
         If frm.ShowDialog = DialogResult.OK And frm.LoginError = False Then
             strSenha = frm.strSenhafrm
             strNome = frm.strUserfrm
@@ -114,10 +116,10 @@ Public Class CUser
             cmd.CommandText = strSql
             cmd.Parameters.AddWithValue("@user", strNome)
             cmd.Parameters.AddWithValue("@senha", strSenha)
-            Conn.Open()
-
-            Dr = cmd.ExecuteReader()
             Try
+                Conn.Open()
+
+                Dr = cmd.ExecuteReader()
                 If Dr.Read Then
                     'varre até encontrar os dados.
                     intIDuser = Dr(0).ToString  'id
@@ -156,6 +158,9 @@ Public Class CUser
                 Dr.Close()
             Catch ex As Exception
                 Microsoft.VisualBasic.MsgBox("Erro " + Chr(13) + Chr(10) + ex.ToString, MsgBoxStyle.Critical, "Erro")
+            Finally
+                If Dr IsNot Nothing Then Dr.Close()
+                If Conn IsNot Nothing Then Conn.Close()
             End Try
         End If
     End Sub
@@ -261,6 +266,7 @@ Public Class CUser
             Conn.Close()
 
         Catch ex As Exception
+            intIDuser = 0
             Microsoft.VisualBasic.MsgBox("Erro " + Chr(13) + Chr(10) + ex.ToString, MsgBoxStyle.Critical, "Erro")
         End Try
     End Sub
