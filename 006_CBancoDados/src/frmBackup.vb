@@ -132,11 +132,8 @@ Public Class frmBackup
                     'Caminho com arquivo para copiar
                     strDirNewCopiaBackUp = strDirBackUp & "\" & strNomeArquivo
 
-                    'Delete arquivo sobreposto
-                    IO.File.Delete(strDirNewCopiaBackUp)
-
-                    'Copiar o arquivo para o diretório de origem o segundo parment é o destino
-                    IO.File.Copy(strArquivoOriginal, strDirNewCopiaBackUp)
+                    'Copiar o arquivo sobrepondo o existente; o segundo parment é o destino
+                    IO.File.Copy(strArquivoOriginal, strDirNewCopiaBackUp, True)
                     MsgBox("BackUp realizado com sucesso.")
                 End If
             Else
@@ -178,14 +175,10 @@ Public Class frmBackup
         Try
             If ofdArquivoBD.ShowDialog = Windows.Forms.DialogResult.OK Then
                 strArquivoFileName = ofdArquivoBD.FileName
-                'Procura por arquivo já existe
-                If IO.File.Exists(strArqOriginal) Then
-                    ' File.Copy without the overwrite flag throws when the target exists, so the
-                    ' current database is deleted first.
-                    IO.File.Delete(strArqOriginal)
-                End If
+                ' The chosen file is read whole before the current database is written, so a file
+                ' that cannot be read, or the database itself, leaves the database as it was.
                 'copia arquivo para restauração do arquivo
-                System.IO.File.Copy(strArquivoFileName, strArqOriginal)
+                IO.File.WriteAllBytes(strArqOriginal, IO.File.ReadAllBytes(strArquivoFileName))
 
                 ' This message appears before the user check below, so it shows even if
                 ' re-registration then throws.
