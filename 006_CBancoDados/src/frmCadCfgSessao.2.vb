@@ -59,8 +59,8 @@ Partial Public Class frmCadCfgSessao
 
     'Conversão entre Arrays e Strings:
     Public Function ConvVetorStr(ByVal Vetor As ArrayList) As String
-        ' Starting from Nothing means an empty list returns Nothing rather than an empty string.
-        Dim str As String = Nothing
+        ' Starting from an empty string means an empty list returns an empty string.
+        Dim str As String = ""
         For cont As Integer = 0 To Vetor.Count - 1
             ' Every item, the last included, is followed by "|", so {"A","B"} becomes "A|B|". An
             ' item that itself contains "|" comes back as several items after ConvStrVetor, and an
