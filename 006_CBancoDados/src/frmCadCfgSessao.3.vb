@@ -25,7 +25,7 @@ Partial Public Class frmCadCfgSessao
         End If
         If Me.chkbDurReforco.Checked = True And Me.txtDurReforco.Text <> Nothing Then
             Me.lblResDuracaoReforco.Visible = True
-            Me.lblResDuracaoReforco.Text = Format("{0:D2}", Me.txtDurReforco.Text)
+            Me.lblResDuracaoReforco.Text = String.Format("{0:D2}", CInt(Me.txtDurReforco.Text))
         Else
             Me.lblResDuracaoReforco.Visible = False
         End If
