@@ -323,6 +323,7 @@ Partial Public Class frmCadCfgSessao
         ' turned into seconds, so 30 minutes with a 90 second criterion gives 1800 / 90 = 20
         ' switches. The caller has already made sure the criterion is above zero, so there is no
         ' division by zero.
+        If Not IsNumeric(txtDurTempo.Text) Then MsgBox("Escolha um valor válido para a duração da sessão. O valor digitado não é um número.", MsgBoxStyle.Information, "Erro no TEMPO") : Exit Sub
         Dim dblRes As Double = (CInt(txtDurTempo.Text) * 60) / CInt(txtCriterioTrocaTempo.Text)
         ' The session fits only when the switch count is a whole, even number, so that both
         ' components get the same share. For example, 1800 / 7 = 257.14 and 1800 / 120 = 15 are
@@ -359,6 +360,7 @@ Partial Public Class frmCadCfgSessao
     Private Sub CompatibilidadeReforco()
         ' This is the same rule as the time check, counted in reinforcers. For example, 40
         ' reinforcers with a criterion of 5 give 8 switches, which is 4 per component.
+        If Not IsNumeric(txtDurReforco.Text) Then MsgBox("Escolha um valor válido para a duração da sessão em reforços. O valor digitado não é um número.", MsgBoxStyle.Information, "Erro no Número Reforço") : Exit Sub
         Dim dblRes As Double = CInt(txtDurReforco.Text) / CInt(txtCriterioTrocaReforco.Text)
         'Se for compatível informa o número de trocas
         If (dblRes Mod 2) = 0 Then
