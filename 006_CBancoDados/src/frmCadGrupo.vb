@@ -74,11 +74,11 @@ Public Class frmCadGrupo
 
                 'Disparando evento de cadastrado
                 RaiseEvent GrupoCadastrado()
-            End If
 
-            ' The fields are cleared after any insert attempt, and the dialog stays open for the
-            ' next group.
-            ResetForm()
+                ' The fields are cleared after a successful insert, and the dialog stays open for the
+                ' next group.
+                ResetForm()
+            End If
 
         End If
 
