@@ -13,12 +13,12 @@ Public Class frmDelProjeto
 
     End Sub
     Private Sub ListaProjetos()
+        Dim Conn As New OleDbConnection
+        Dim Reader As OleDbDataReader = Nothing
         Try
 
-            Dim Conn As New OleDbConnection
             Conn.ConnectionString = strConn
             Dim Cmmd As OleDbCommand = Conn.CreateCommand
-            Dim Reader As OleDbDataReader
             Dim Titulo As String
             strSql = "Select * FROM table_projeto"
             Cmmd.Parameters.Clear()
@@ -39,6 +39,9 @@ Public Class frmDelProjeto
 
         Catch ex As Exception
             MsgBox("Erro " & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Conn.Close()
         End Try
 
     End Sub
