@@ -17,15 +17,16 @@ Public Class frmInfoUser
     Dim intIDUser As Integer
 
     Private Sub CarregaListaUser()
+        Dim dbuC As New OleDbConnection
+        Dim dbuRead As OleDbDataReader = Nothing
         Try
-            Dim dbuC As New OleDbConnection
             dbuC.ConnectionString = strConn
             Dim dbuCmd As OleDbCommand = dbuC.CreateCommand
             strSql = "Select * FROM table_user"
             dbuCmd.CommandText = strSql
             dbuCmd.Parameters.Clear()
             dbuC.Open()
-            Dim dbuRead As OleDbDataReader = dbuCmd.ExecuteReader
+            dbuRead = dbuCmd.ExecuteReader
             lstUser.Clear()
             Do While dbuRead.Read
                 ' Column 0 is the ID and column 4 is the name shown in the list.
@@ -51,6 +52,9 @@ Public Class frmInfoUser
 
         Catch ex As Exception
             MsgBox("Erro " + vbCrLf + ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            If dbuRead IsNot Nothing Then dbuRead.Close()
+            If dbuC IsNot Nothing Then dbuC.Close()
         End Try
     End Sub 'CarregaListaUser
 
@@ -66,9 +70,14 @@ Public Class frmInfoUser
     End Sub
 
     Private Sub BuscaInfoUser(ByVal id As Integer)
+        Dim dbuC As New OleDbConnection
+        Dim dbuC2 As New OleDbConnection
+        Dim dbuC3 As New OleDbConnection
+        Dim dbuRead As OleDbDataReader = Nothing
+        Dim dbuReadProj As OleDbDataReader = Nothing
+        Dim dbuReadLogin As OleDbDataReader = Nothing
         Try
             Dim tempnum As Integer
-            Dim dbuC As New OleDbConnection
             Dim dbuCmd As OleDbCommand
             ' Reset before the query. If no row matches the ID, only the count and grid are
             ' cleared and the other fields keep the previous user's values.
@@ -85,7 +94,7 @@ Public Class frmInfoUser
 
             dbuC.Open()
 
-            Dim dbuRead As OleDbDataReader = dbuCmd.ExecuteReader
+            dbuRead = dbuCmd.ExecuteReader
 
             If dbuRead.Read Then
                 lblNome.Text = dbuRead.Item(1).ToString
@@ -101,7 +110,6 @@ Public Class frmInfoUser
                     lblPermissao.Text = "Experimentador"
                 End If
 
-                Dim dbuC2 As New OleDbConnection
                 Dim dbuCmd2 As OleDbCommand
                 dbuC2.ConnectionString = strConn
                 dbuCmd2 = dbuC2.CreateCommand
@@ -109,7 +117,7 @@ Public Class frmInfoUser
                 dbuCmd2.Parameters.Clear()
                 dbuCmd2.CommandText = strSql
                 dbuC2.Open()
-                Dim dbuReadProj As OleDbDataReader = dbuCmd2.ExecuteReader
+                dbuReadProj = dbuCmd2.ExecuteReader
                 Dim strProj As String
                 Dim blnExiste As Boolean
                 chklstProjetos.Items.Clear()
@@ -134,7 +142,6 @@ Public Class frmInfoUser
                 dbuReadProj.Close()
 
                 'pesquisa login realizados pelo usuário
-                Dim dbuC3 As New OleDbConnection
                 Dim dbuCmd3 As OleDbCommand
                 dbuC3.ConnectionString = strConn
                 dbuCmd3 = dbuC3.CreateCommand
@@ -143,7 +150,7 @@ Public Class frmInfoUser
                 dbuCmd3.Parameters.AddWithValue("@iduser", id)
                 dbuCmd3.CommandText = strSql
                 dbuC3.Open()
-                Dim dbuReadLogin As OleDbDataReader = dbuCmd3.ExecuteReader
+                dbuReadLogin = dbuCmd3.ExecuteReader
                 Dim strLogin() As String
                 Dim inCont As Integer = 0
                 While dbuReadLogin.Read()
@@ -163,6 +170,13 @@ Public Class frmInfoUser
             dbuRead.Close()
         Catch ex As Exception
             MsgBox("Erro " + vbCrLf + ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            If dbuReadLogin IsNot Nothing Then dbuReadLogin.Close()
+            If dbuReadProj IsNot Nothing Then dbuReadProj.Close()
+            If dbuRead IsNot Nothing Then dbuRead.Close()
+            dbuC3.Close()
+            dbuC2.Close()
+            dbuC.Close()
         End Try
     End Sub 'BuscaInfoUser
 
@@ -204,6 +218,7 @@ Public Class frmInfoUser
     Private Sub lstboxUser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstboxUser.SelectedIndexChanged
         ' Relies on the listbox and lstUser sharing positions to turn the selection back into a
         ' user ID.
+        If lstboxUser.SelectedIndex < 0 Then Exit Sub
         intIDUser = CInt(lstUser.GetKey(lstboxUser.SelectedIndex))
         BuscaInfoUser(intIDUser)
     End Sub 'lstboxUser_SelectedIndexChanged
@@ -233,12 +248,13 @@ Public Class frmInfoUser
             Dim Cont As Integer
             Dim strProj As String
             Dim intidproj As Integer
+            Dim lstFalha As New List(Of Integer)
 
             For Cont = 0 To chklstProjetos.Items.Count - 1
                 If CBool(chklstProjetos.GetItemCheckState(Cont)) <> CBool(chkListInicial.GetItemCheckState(Cont)) Then
                     strProj = chklstProjetos.Items(Cont).ToString
-                    ' The title is matched with LIKE, so the first row read wins. A result of -1
-                    ' means no row or an error, and that item is skipped.
+                    ' The title is matched exactly, so the first row read wins. A result of -1
+                    ' means no row or an error, and that item is skipped and kept unsaved.
                     intidproj = BuscaIdProj(strProj)
                     If intidproj >= 0 Then
                         Dim cadProj As New CBancoDados.Dll_User.CUser
@@ -247,17 +263,23 @@ Public Class frmInfoUser
                         Else
                             cadProj.DeletaUserProj(intidproj, intIDUser)
                         End If
+                    Else
+                        lstFalha.Add(Cont)
                     End If
                 End If
             Next
             ' The baseline is only moved once every write has run, so a later click or closing
             ' sends only newer differences.
             For Cont = 0 To chklstProjetos.Items.Count - 1
-                If CBool(chklstProjetos.GetItemCheckState(Cont)) <> CBool(chkListInicial.GetItemCheckState(Cont)) Then
+                If CBool(chklstProjetos.GetItemCheckState(Cont)) <> CBool(chkListInicial.GetItemCheckState(Cont)) AndAlso Not lstFalha.Contains(Cont) Then
                     chkListInicial.SetItemCheckState(Cont, chklstProjetos.GetItemCheckState(Cont))
                 End If
             Next
-            MsgBox("Atualização Realizada com sucesso!.")
+            If lstFalha.Count > 0 Then
+                MsgBox("Não Foi possível Atualizar todos os projetos.", MsgBoxStyle.Critical, "Erro")
+            Else
+                MsgBox("Atualização Realizada com sucesso!.")
+            End If
         Catch ex As Exception
             MsgBox("Não Foi possível Atualizar." + vbCrLf + "Erro " + vbCrLf + ex.ToString, MsgBoxStyle.Critical, "Erro")
         End Try
@@ -271,7 +293,7 @@ Public Class frmInfoUser
             Dim intCont As Integer
             dbuC.ConnectionString = strConn
             dbuCmd = dbuC.CreateCommand
-            strSql = "Select * FROM table_projeto WHERE (Titulo_proj LIKE @Titulo)"
+            strSql = "Select * FROM table_projeto WHERE (Titulo_proj = @Titulo)"
             dbuCmd.Parameters.Clear()
             dbuCmd.Parameters.AddWithValue("@Titulo", projeto)
             dbuCmd.CommandText = strSql
