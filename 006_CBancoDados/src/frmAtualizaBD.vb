@@ -260,9 +260,9 @@ Public Class frmAtualizaBD
 
         Dim cmdProjDestino As OleDbCommand = connProjDestino.CreateCommand
 
-        ' Existence is decided only by a LIKE match on the title against the local database. Any
+        ' Existence is decided only by the exact title against the local database. Any
         ' destination row that matches puts the project in the update list.
-        strQuery = "SELECT * FROM table_projeto where (Titulo_proj like @titulo)"
+        strQuery = "SELECT * FROM table_projeto where (Titulo_proj = @titulo)"
         cmdProjDestino.CommandText = strQuery
         cmdProjDestino.Parameters.Clear()
         cmdProjDestino.Parameters.AddWithValue("@titulo", strTitulo)
