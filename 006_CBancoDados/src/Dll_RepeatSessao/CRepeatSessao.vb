@@ -233,8 +233,8 @@ Public Class CRepeatSessao
     ''' a partly filled object.
     ''' </summary>
     Public Sub BuscaRepeteSessao(ByVal idSessao As Integer)
+        Dim ocon As New OleDbConnection
         Try
-            Dim ocon As New OleDbConnection
             ocon.ConnectionString = strConn
             Dim ocmd, ocmd2, ocmd3 As OleDbCommand
             ocmd = ocon.CreateCommand
@@ -374,6 +374,8 @@ Public Class CRepeatSessao
             ocon.Close()
         Catch ex As Exception
             MsgBox("Não foi possível acessar a Sessão selecionada." & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Erro")
+        Finally
+            ocon.Close()
         End Try
     End Sub
     ''' <summary>
@@ -449,8 +451,8 @@ Public Class CRepeatSessao
     ''' fields keep their previous values. Errors are shown, not thrown.
     ''' </summary>
     Private Sub CarregaValoresProgComplexo(ByVal intIDcfgsessao As Integer)
+        Dim ocon1 As New OleDbConnection
         Try
-            Dim ocon1 As New OleDbConnection
             ocon1.ConnectionString = strConn
             Dim ocmd As OleDbCommand
             ocmd = ocon1.CreateCommand
@@ -475,6 +477,8 @@ Public Class CRepeatSessao
             ocon1.Close()
         Catch ex As Exception
             MsgBox("Erro ao CARREGAR VALORES DO PROGRAMA COMPLEXO." & vbNewLine & ex.ToString, MsgBoxStyle.Critical, "Erro")
+        Finally
+            ocon1.Close()
         End Try
     End Sub
     ''' <summary>
