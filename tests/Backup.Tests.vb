@@ -51,19 +51,15 @@ Public Class BackupTests
         NovoProjeto("Projeto B", idAna)
         NovoUser("Bia", "bia", 3)
         Inicia("ana")
-        Ui.Run(Sub() Clica(frm, "btnBackUp"), Sub(f)
-                                                 If TypeOf f IsNot CBancoDados.frmBackup Then
-                                                     Arquivo(f, strCopia)
-                                                     Return
-                                                 End If
-                                                 f.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.R Or Keys.Control Or Keys.Alt)})
-                                                 Clica(f, "btnRestaurarBackUp")
-                                                 If f.Visible Then Clica(f, "btnFechar")
-                                             End Sub)
+        Restaura(strCopia)
         Assert.Equal({"...::: Restauração :::...: Restauração Realizada com sucesso." & vbCrLf & "REINICIE O PROGRAMA"}, Ui.Mensagens)
         Assert.Equal(Linhas(strCopia), Linhas(Banco.Arquivo))
         Inicia("ana")
         Assert.Equal({"Projeto A"}, Ui.Ctl(Of TreeView)(frm, "treeProjetos").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        ' The database itself chosen as the backup leaves it as it was.
+        Dim lstAntes = Linhas(Banco.Arquivo)
+        Restaura(Banco.Arquivo)
+        Assert.Equal(lstAntes, Linhas(Banco.Arquivo))
     End Sub
 
     ' Before login: another machine's project comes in whole, into a database whose own project makes
@@ -139,6 +135,19 @@ Public Class BackupTests
                                                 Clica(f, "btnLogin")
                                             End Sub)
         Ui.Mensagens.Clear()
+    End Sub
+
+    ' btnBackUp, Alt+Ctrl+R, btnRestaurarBackUp with this file chosen.
+    Private Sub Restaura(strArquivo As String)
+        Ui.Run(Sub() Clica(frm, "btnBackUp"), Sub(f)
+                                                 If TypeOf f IsNot CBancoDados.frmBackup Then
+                                                     Arquivo(f, strArquivo)
+                                                     Return
+                                                 End If
+                                                 f.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.R Or Keys.Control Or Keys.Alt)})
+                                                 Clica(f, "btnRestaurarBackUp")
+                                                 If f.Visible Then Clica(f, "btnFechar")
+                                             End Sub)
     End Sub
 
     ' btnBackUpBeforeLogin, dated file name, folder chosen by escolhe; the folder dialog is answered OK.
