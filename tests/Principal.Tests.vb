@@ -197,6 +197,7 @@ Public Class PrincipalTests
     Public Sub VeUsuariosComProjetosELogins()
         Abre()
         NovoProjeto("Projeto A")
+        NovoProjeto("Projeto_A")
         NovoUsuario("Bia Lima", "bia", "s2", 3)
         Entra("ana", "s1")
         Clique("btnInfoUser")
@@ -220,6 +221,13 @@ Public Class PrincipalTests
         lst.SelectedIndex = 0
         lst.SelectedIndex = 1
         Assert.True(chk.GetItemChecked(0))
+        ' A title is matched as it is, so "Projeto_A" is the project given.
+        Assert.Equal("Projeto_A", chk.Items(1))
+        chk.SetItemChecked(1, True)
+        Ui.Run(Sub() Ctl(Of Button)(f, "btnAtualizaProj").PerformClick())
+        lst.SelectedIndex = 0
+        lst.SelectedIndex = 1
+        Assert.True(chk.GetItemChecked(1))
     End Sub
 
     <Fact>
@@ -449,11 +457,14 @@ Public Class PrincipalTests
                    objSessao.CadastraDadosSessao(objSessao.IDCfgSessao, Now, "1|2|3")
                End Sub)
         NovoProjeto("Projeto B")
+        ' Its title is matched as it is, so "Projeto B" stays.
+        NovoProjeto("Projeto_B")
         Entra("ana", "s1")
         Clique("btnDelProjeto", Sub(f)
                                     If TypeOf f IsNot frmDelProjeto Then Return
                                     Dim chk = Ctl(Of CheckedListBox)(f, "chcklstProj")
                                     chk.SetItemChecked(chk.Items.IndexOf("Projeto A"), True)
+                                    chk.SetItemChecked(chk.Items.IndexOf("Projeto_B"), True)
                                     Clica(f, "btnDel", "btnClose")
                                 End Sub, "Yes")
         Assert.Contains("Operação Concluída", Ui.Mensagens.Last())
