@@ -22,6 +22,8 @@ Public Class AnaliseTests
     Const Tipo5 = "5|10000|4|20000|12|30000|4|40000|5|50000|12|60000|5|70000|12|90000|4|100000|5|110000|15|120000|3|120000|"
     ' FR 2 ended by its second reinforcer at 4.5 s, before the first minute.
     Const Curta = "4|1000|5|2000|4|3000|5|4500|15|4500|3|4500|"
+    ' Two components changed every 2 reinforcers, cut at 30 s and stored at the next start: no end record.
+    Const Interrompida = "4|5000|5|10000|4|15000|5|20000|12|20000|4|30000|"
 
     Public Sub New()
         Banco.Novo()
@@ -37,6 +39,7 @@ Public Class AnaliseTests
         Sessao(5, "Tipo4", 4, {"3,3", "3,1", "3,2"}, Tipo4, "1|2|1|2|", 0, 1, 0)
         Sessao(6, "Tipo5", 5, {"3,1", "3,1", "3,1"}, Tipo5, "1|2|1|2|", 30, 0, 0)
         Sessao(7, "Curta", 1, {"3,2"}, Curta)
+        Sessao(8, "Interrompida", 3, {"3,2", "3,2"}, Interrompida, "1|2|1|", 0, 2, 0)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -217,6 +220,13 @@ Public Class AnaliseTests
         Dim a = Analisa("DoisCompRef")
         Clica(a, "btnCompLinha")
         Assert.Equal({"00:00:20 4 2 1", "00:01:00 4 2 2", "00:02:00 2 1 1", "TOTAL 10 5 "}, Linhas(a, "dtgridTabela", 0, 1, 2, 7))
+        ' A session without its end record gives the total alone.
+        Dim p = Application.OpenForms.OfType(Of AnaliseProgRef4.frmPrincipal).Single()
+        Escolhe(p, "Interrompida")
+        Clica(p, "btnTabelas")
+        Dim c = Mdi().MdiChildren.Last()
+        Clica(c, "btnCompLinha")
+        Assert.Equal({"TOTAL 0 0 "}, Linhas(c, "dtgridTabela", 0, 1, 2, 7))
     End Sub
 
     <Fact>
