@@ -1,4 +1,0 @@
-Partial Class frmAnalise
-    Inherits System.Windows.Forms.Form
-
-End Class
