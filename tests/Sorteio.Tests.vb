@@ -76,6 +76,44 @@ Public Class SorteioTests
         Assert.Equal(rnd, f.ValoresSorteio.Cast(Of Object).Select(Function(v) CInt(v)).ToList())
     End Sub
 
+    ' A mean next to the maximum: the first draws can rise to it only together with the last one.
+    <Fact>
+    Public Sub Aleatorio_MediaJuntoAoMaximo_Termina()
+        Dim f As New FrmSorteio
+        Dim tarefa = Task.Run(Sub()
+                                  For k = 1 To 5 : f.GeraRandom(0, 99, 100, 3) : Next
+                              End Sub)
+        Assert.True(tarefa.Wait(10000))
+        Assert.Equal(297, Lista(f).Sum())
+    End Sub
+
+    ' Manual values 3 and 5, the 3 edited to 7, then accepted.
+    <Fact>
+    Public Sub Manual_EditarUmValor_RefazASomaEAMedia()
+        Dim f As New FrmSorteio
+        Dim soma As String = Nothing
+        Ui.Run(Sub() f.ShowDialog(),
+               Sub(frm)
+                   If TypeOf frm IsNot FrmSorteio Then      ' the InputBox
+                       frm.Controls.OfType(Of TextBox).Single().Text = "7"
+                       frm.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                       Return
+                   End If
+                   C(Of RadioButton)(frm, "RBtnManual").PerformClick()
+                   For Each v In {"3", "5"}
+                       C(Of MaskedTextBox)(frm, "mtxManualValor").Text = v
+                       C(Of Button)(frm, "btnAddValor").PerformClick()
+                   Next
+                   C(Of ListBox)(frm, "lstboxValores").SelectedIndex = 0
+                   C(Of Button)(frm, "Button2").PerformClick()
+                   soma = C(Of Label)(frm, "lblSomaValores").Text
+                   C(Of Button)(frm, "btnAceitar").PerformClick()
+               End Sub)
+        Assert.Equal("Soma dos Valores: 12", soma)
+        Assert.Equal(7, f.ValorMaximo)
+        Assert.Equal(6.0, f.ValorMedio)
+    End Sub
+
     <Fact>
     Public Sub Progressao_ComDoisElementos_Recusa()
         Dim f As New FrmSorteio

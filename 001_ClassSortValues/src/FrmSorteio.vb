@@ -125,9 +125,7 @@ Public Class FrmSorteio
                 End If
 
                 i = i + 1
-                ' The index wraps before it reaches the last slot, so only the first intNvalues -
-                ' 1 values are ever nudged.
-                If i >= intNvalues - 1 Then i = 0
+                If i >= intNvalues Then i = 0
             Loop
             intSoma = 0
             For Me.i = 0 To intNvalues - 1
@@ -425,6 +423,7 @@ Public Class FrmSorteio
                 If IsNumeric(strAlteraValor) Then
                     ' The edited value is stored as the entered string, like a manual entry.
                     lstboxValores.Items(lstboxValores.SelectedIndex) = strAlteraValor
+                    CalculaManual()
                 Else
                     MsgBox("Novo valor inválido", MsgBoxStyle.Information, "Erro")
                 End If
