@@ -431,7 +431,7 @@ Public Class CTimeControle
         Set(ByVal value As Boolean)
 
             If value = True Then
-                ' FimRC fires once intTotalSessaoMls minus this stamp reaches intRC.
+                ' FimRC fires once the raw chronometer minus this stamp reaches intRC.
                 intRCMls = objChronos.TimeTotalSessaoMls
             End If
 
@@ -496,189 +496,191 @@ Public Class CTimeControle
     'Timer para contagem da sessão
 
     Private Sub TimerInterval(sender As Object, e As EventArgs) Handles objTimer.Elapsed
+        SyncLock objTimer
 
-        ' Each tick refreshes the chronometer, derives the pause-adjusted session time, then tests
-        ' in fixed order: RC, FT, VT, timeouts, component change, session end.
-        FinishSes = objChronos.TempoAtualSistema
+            ' Each tick refreshes the chronometer, derives the pause-adjusted session time, then tests
+            ' in fixed order: RC, FT, VT, timeouts, component change, session end.
+            FinishSes = objChronos.TempoAtualSistema
 
-        'IMPLEMENTADO O PAUSE#######################################################################
-        'PEDE AO TIMER PARA FAZER SEU SERVIÇO DE CRONOMETRAGEM
-        objChronos.SetTimer(StartSes, FinishSes, PauseSes)
+            'IMPLEMENTADO O PAUSE#######################################################################
+            'PEDE AO TIMER PARA FAZER SEU SERVIÇO DE CRONOMETRAGEM
+            objChronos.SetTimer(StartSes, FinishSes, PauseSes)
 
-        'TEMPO DO CRONOMETRO NO MOMENTO SEM INTERFERENCIAS COM PAUSE DO CRONOMETRO
-        intTotalSessaoMls = If(PauseRCON > 0, PauseRCON, objChronos.TimeTotalSessaoMls) - intPauseSes
-        ' Raw chronometer minus accumulated pauses, for example raw 64 000 with 4 000 paused gives
-        ' 60 000; during an RC pause it stays at the value it had when the pause began. strTempo
-        ' is that number as text, not a formatted clock.
-        strTempo = intTotalSessaoMls.ToString
+            'TEMPO DO CRONOMETRO NO MOMENTO SEM INTERFERENCIAS COM PAUSE DO CRONOMETRO
+            intTotalSessaoMls = If(PauseRCON > 0, PauseRCON, objChronos.TimeTotalSessaoMls) - intPauseSes
+            ' Raw chronometer minus accumulated pauses, for example raw 64 000 with 4 000 paused gives
+            ' 60 000; during an RC pause it stays at the value it had when the pause began. strTempo
+            ' is that number as text, not a formatted clock.
+            strTempo = intTotalSessaoMls.ToString
 
-        'HA ALGUM EVENTO PARA SER ATENDIDO?###################
-        '1-ENCERRAMENTO DA SESSÃO
-        '------------------------------------------------------
-        'NAO HA
-        'VER ABAIXO RC, TC, FT e Evento
-
-        '2-TROCA DE COMPONENTE EM COMPLEXOS - ENTRA EM FUNCIONAMENTO O CONTADOR DE TROCAS
-        '------------------------------------------------------------------------------------------
-        '2 situações para troca: com timeout ou não
-
-        '3-LIMITAD HOLD
-        '----------------------------------------------------------------------------------------------
-
-        '4-TIME OUT
-        '----------------------------------------------------------------------------------------------
-
-        '5-RESPOSTA DE CONSUMAÇÃO
-        '-----------------------------------------------------------------------------------------------
-
-        '6-REFORMADOR INDEPENDENTE DE RESPOSTA - mais de um, preparado para um (IRT ou DRL)FT-----
-        '-----------------------------------------------------------------------------------------------
-
-
-        '7-REFORMADOR INDEPENDENTE DE RESPOSTA - mais de um, preparado para um (IRT ou DRL)VT-----
-        '-----------------------------------------------------------------------------------------------------
-
-
-        If blnAguardaEvento = False Then
-            '8-VERIFICACAO RC -CONSUMACAO--------------------------
+            'HA ALGUM EVENTO PARA SER ATENDIDO?###################
+            '1-ENCERRAMENTO DA SESSÃO
             '------------------------------------------------------
-            If PauseRCON = 0 Or blnRC Then 'verifica se não está com pause=on
+            'NAO HA
+            'VER ABAIXO RC, TC, FT e Evento
+
+            '2-TROCA DE COMPONENTE EM COMPLEXOS - ENTRA EM FUNCIONAMENTO O CONTADOR DE TROCAS
+            '------------------------------------------------------------------------------------------
+            '2 situações para troca: com timeout ou não
+
+            '3-LIMITAD HOLD
+            '----------------------------------------------------------------------------------------------
+
+            '4-TIME OUT
+            '----------------------------------------------------------------------------------------------
+
+            '5-RESPOSTA DE CONSUMAÇÃO
+            '-----------------------------------------------------------------------------------------------
+
+            '6-REFORMADOR INDEPENDENTE DE RESPOSTA - mais de um, preparado para um (IRT ou DRL)FT-----
+            '-----------------------------------------------------------------------------------------------
 
 
-                ' Checked while not paused, and while a pause waits for the RC limit, on the raw
-                ' chronometer as intRCMls is; the pause ends with it. RC does not test blnEvento,
-                ' so it can fire with an event pending; it sets blnEvento, which then blocks FT
-                ' and VT on the same tick.
-                If (blnRC = True) And (objChronos.TimeTotalSessaoMls - intRCMls >= intRC) Then
+            '7-REFORMADOR INDEPENDENTE DE RESPOSTA - mais de um, preparado para um (IRT ou DRL)VT-----
+            '-----------------------------------------------------------------------------------------------------
 
-                    blnRC = False
-                    If blnPauseRC = False Then
-                        Pause_RC_OFF = True  'desativa a pausa para TCs
-                    End If
 
-                    blnEvento = True
-                    RaiseEvent FimRC()
-                End If
-
-                '9-FT--------------------------------------------
+            If blnAguardaEvento = False Then
+                '8-VERIFICACAO RC -CONSUMACAO--------------------------
                 '------------------------------------------------------
-
-                If objFT.Enable = True And intTotalSessaoMls - objFT.TempoIniFT >= objFT.TempoFixo - intCarryOverFT And blnEvento = False Then
-
-                    ' Advancing by TempoFixo rather than to the current time keeps FT on a fixed
-                    ' grid. TempoFixo 10 000 fired at 10 007 makes the next one due at 20 000.
-                    objFT.TempoIniFT += objFT.TempoFixo
-
-                    blnEvento = True
-                    RaiseEvent ReforcoIndepResp(intTotalSessaoMls)
-
-                    'se FT treino, incrementa contador de reforçamento
-                    If objFT.Treino = True Then objFT.IncrementaReforcoTreino()
-
-                    'reforçador entregue, flag de controle evento OFF
-                    intCarryOverFT = 0
-                End If
+                If PauseRCON = 0 Or blnRC Then 'verifica se não está com pause=on
 
 
-                '10-VT----------------------------------------------
-                If objVT.Enable = True And intTotalSessaoMls - intVT >= objVT.TempoVigente And blnEvento = False Then
-                    ' intVT accumulates the VT values already served, so each is measured from the
-                    ' previous due time. It is advanced with the current value before the list
-                    ' moves on.
-                    intVT += objVT.TempoVigente
+                    ' Checked while not paused, and while a pause waits for the RC limit, on the raw
+                    ' chronometer as intRCMls is; the pause ends with it. RC does not test blnEvento,
+                    ' so it can fire with an event pending; it sets blnEvento, which then blocks FT
+                    ' and VT on the same tick.
+                    If (blnRC = True) And (objChronos.TimeTotalSessaoMls - intRCMls >= intRC) Then
 
-                    blnEvento = True
-                    RaiseEvent ReforcoIndepResp(intTotalSessaoMls)
+                        blnRC = False
+                        If blnPauseRC = False Then
+                            Pause_RC_OFF = True  'desativa a pausa para TCs
+                        End If
 
-                    'se VT , incrementa contador de valor vigente - avança para ao próximo da lista
-
-                    objVT.IncrementaValorLista()
-
-                End If
-
-                '10-TIME OUT por TROCA REF-----------------------
-                If blnTimeOutTrocaRef And (intTotalSessaoMls - intTOtrocaRef_ini) >= intTimeOut Then
-
-                    ' A duration of 0 stays 0. Otherwise the session is extended by the timeout
-                    ' length.
-                    If intDurSessao > 0 Then
-                        intDurSessao += intTimeOut
+                        blnEvento = True
+                        RaiseEvent FimRC()
                     End If
-                    blnTimeOutTrocaRef = False
 
-                    'Evento para gerenciar os eventos de interrupcao de troca de componente em complexo
-                    'Ele também passa os parâmetros de troca atual em TS e integer (ms)
-                    RaiseEvent FimTO(FinishSes, intTotalSessaoMls)
-                End If
+                    '9-FT--------------------------------------------
+                    '------------------------------------------------------
 
-                '11-TIME OUT COMPONENTES COMPLEXOS--------------------
-                If blnTrocaComplexo = True Then
+                    If objFT.Enable = True And intTotalSessaoMls - objFT.TempoIniFT >= objFT.TempoFixo - intCarryOverFT And blnEvento = False Then
 
-                    'se precisa livrar tempo para trocar componentes ou fazer time out
-                    'Situação timeout--------------------------------------------
-                    '-------------------------------------------------------------------
-                    If blnTimeOut = True Then
+                        ' Advancing by TempoFixo rather than to the current time keeps FT on a fixed
+                        ' grid. TempoFixo 10 000 fired at 10 007 makes the next one due at 20 000.
+                        objFT.TempoIniFT += objFT.TempoFixo
+
+                        blnEvento = True
+                        RaiseEvent ReforcoIndepResp(intTotalSessaoMls)
+
+                        'se FT treino, incrementa contador de reforçamento
+                        If objFT.Treino = True Then objFT.IncrementaReforcoTreino()
+
+                        'reforçador entregue, flag de controle evento OFF
+                        intCarryOverFT = 0
+                    End If
 
 
-                        'troca componente pelo timeout-----------
-                        If (intTotalSessaoMls - intTrocaComponenteAcum) >= intTimeOut Then 'testa se o timeout programado acaba em um intervalo de troca programada
-                            ' Boundaries advance by fixed amounts from intTrocaComponenteAcum. An
-                            ' interval of 60 000 and a timeout of 10 000 give a change at 60 000,
-                            ' the timeout end at 70 000 and the next change at 130 000. Here the
-                            ' duration is extended even when it is 0.
-                            intTrocaComponenteAcum += intTimeOut
+                    '10-VT----------------------------------------------
+                    If objVT.Enable = True And intTotalSessaoMls - intVT >= objVT.TempoVigente And blnEvento = False Then
+                        ' intVT accumulates the VT values already served, so each is measured from the
+                        ' previous due time. It is advanced with the current value before the list
+                        ' moves on.
+                        intVT += objVT.TempoVigente
+
+                        blnEvento = True
+                        RaiseEvent ReforcoIndepResp(intTotalSessaoMls)
+
+                        'se VT , incrementa contador de valor vigente - avança para ao próximo da lista
+
+                        objVT.IncrementaValorLista()
+
+                    End If
+
+                    '10-TIME OUT por TROCA REF-----------------------
+                    If blnTimeOutTrocaRef And (intTotalSessaoMls - intTOtrocaRef_ini) >= intTimeOut Then
+
+                        ' A duration of 0 stays 0. Otherwise the session is extended by the timeout
+                        ' length.
+                        If intDurSessao > 0 Then
                             intDurSessao += intTimeOut
-                            blnTimeOut = False 'interrompe o timeout
-                            'Evento para gerenciar os eventos de troca de componente em complexo
-                            'Ele também passa os parâmetros de troca atual em TS e integer (ms)
-                            RaiseEvent FimTO(FinishSes, intTotalSessaoMls)
-
                         End If
+                        blnTimeOutTrocaRef = False
 
-
-                    Else 'Troca normal de componente acaba por aqui (caso contrário, sai e verifica se deu o TO agora
-                        '------------------------------------------------------------------------------------
-                        If (intTotalSessaoMls - intTrocaComponenteAcum) >= intTempoTrocaComplexo Then
-                            ' With intTempoTrocaComplexo at 0 this condition holds on every tick.
-                            intTrocaComponenteAcum += intTempoTrocaComplexo
-
-                            'Evento para gerenciar os eventos de troca de componente em complexo
-                            'Ele também passa os parâmetros de troca atual em TS e integer (ms)
-                            RaiseEvent TrocaComponenteComplexo(FinishSes, intTotalSessaoMls)
-
-                        End If
+                        'Evento para gerenciar os eventos de interrupcao de troca de componente em complexo
+                        'Ele também passa os parâmetros de troca atual em TS e integer (ms)
+                        RaiseEvent FimTO(FinishSes, intTotalSessaoMls)
                     End If
 
+                    '11-TIME OUT COMPONENTES COMPLEXOS--------------------
+                    If blnTrocaComplexo = True Then
+
+                        'se precisa livrar tempo para trocar componentes ou fazer time out
+                        'Situação timeout--------------------------------------------
+                        '-------------------------------------------------------------------
+                        If blnTimeOut = True Then
+
+
+                            'troca componente pelo timeout-----------
+                            If (intTotalSessaoMls - intTrocaComponenteAcum) >= intTimeOut Then 'testa se o timeout programado acaba em um intervalo de troca programada
+                                ' Boundaries advance by fixed amounts from intTrocaComponenteAcum. An
+                                ' interval of 60 000 and a timeout of 10 000 give a change at 60 000,
+                                ' the timeout end at 70 000 and the next change at 130 000. Here the
+                                ' duration is extended even when it is 0.
+                                intTrocaComponenteAcum += intTimeOut
+                                intDurSessao += intTimeOut
+                                blnTimeOut = False 'interrompe o timeout
+                                'Evento para gerenciar os eventos de troca de componente em complexo
+                                'Ele também passa os parâmetros de troca atual em TS e integer (ms)
+                                RaiseEvent FimTO(FinishSes, intTotalSessaoMls)
+
+                            End If
+
+
+                        Else 'Troca normal de componente acaba por aqui (caso contrário, sai e verifica se deu o TO agora
+                            '------------------------------------------------------------------------------------
+                            If (intTotalSessaoMls - intTrocaComponenteAcum) >= intTempoTrocaComplexo Then
+                                ' With intTempoTrocaComplexo at 0 this condition holds on every tick.
+                                intTrocaComponenteAcum += intTempoTrocaComplexo
+
+                                'Evento para gerenciar os eventos de troca de componente em complexo
+                                'Ele também passa os parâmetros de troca atual em TS e integer (ms)
+                                RaiseEvent TrocaComponenteComplexo(FinishSes, intTotalSessaoMls)
+
+                            End If
+                        End If
+
+                    End If
                 End If
-            End If
 
 
-            '12-ENCERRAMENTO SESSAO-------------------------------
-            '------------------------------------------------------
-            If intTotalSessaoMls >= intDurSessao And blnDurTime = True And PauseRCON = 0 Then
-                'Verifica se não é o caso de levar a contagem até o final (carryover) ou não (se não leva, ocorra o tempo esgotado ou uma consumação
+                '12-ENCERRAMENTO SESSAO-------------------------------
+                '------------------------------------------------------
+                If intTotalSessaoMls >= intDurSessao And blnDurTime = True And PauseRCON = 0 Then
+                    'Verifica se não é o caso de levar a contagem até o final (carryover) ou não (se não leva, ocorra o tempo esgotado ou uma consumação
 
-                'so vejo se há evento para atender se houver tempo para isso.
+                    'so vejo se há evento para atender se houver tempo para isso.
 
-                If blnEvento = False Then
+                    If blnEvento = False Then
 
-                    'nao ha evento, encerra o timer e a sessao
-                    objTimer.Enabled = False
+                        'nao ha evento, encerra o timer e a sessao
+                        objTimer.Enabled = False
 
-                    ' Set directly rather than through InicioSessao, so StartSes is left as it
-                    ' was.
-                    blnEnableSessao = False
+                        ' Set directly rather than through InicioSessao, so StartSes is left as it
+                        ' was.
+                        blnEnableSessao = False
 
-                    ' Raised on the first tick at or past the duration with no pending event:
-                    ' with one pending, the session ends once the caller clears Evento.
-                    RaiseEvent FimSessao(intTotalSessaoMls)
+                        ' Raised on the first tick at or past the duration with no pending event:
+                        ' with one pending, the session ends once the caller clears Evento.
+                        RaiseEvent FimSessao(intTotalSessaoMls)
+
+                    End If
+
 
                 End If
 
-
             End If
-
-        End If
+        End SyncLock
 
     End Sub
 
