@@ -22,6 +22,8 @@ Public Class AnaliseTests
     Const Tipo5 = "5|10000|4|20000|12|30000|4|40000|5|50000|12|60000|5|70000|12|90000|4|100000|5|110000|15|120000|3|120000|"
     ' FR 2 ended by its second reinforcer at 4.5 s, before the first minute.
     Const Curta = "4|1000|5|2000|4|3000|5|4500|15|4500|3|4500|"
+    ' Type 4 changed every reinforcer, its first reinforcer at 36 min.
+    Const Longa = "5|2160000|12|2160000|4|2165000|5|2170000|15|2170000|3|2170000|"
     ' Two components changed every 2 reinforcers, cut at 30 s and stored at the next start: no end record.
     Const Interrompida = "4|5000|5|10000|4|15000|5|20000|12|20000|4|30000|"
 
@@ -40,6 +42,7 @@ Public Class AnaliseTests
         Sessao(6, "Tipo5", 5, {"3,1", "3,1", "3,1"}, Tipo5, "1|2|1|2|", 30, 0, 0)
         Sessao(7, "Curta", 1, {"3,2"}, Curta)
         Sessao(8, "Interrompida", 3, {"3,2", "3,2"}, Interrompida, "1|2|1|", 0, 2, 0)
+        Sessao(9, "Longa", 4, {"3,1", "3,1", "3,1"}, Longa, "1|2|1|2|", 0, 1, 0)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -154,6 +157,16 @@ Public Class AnaliseTests
     End Sub
 
     <Fact>
+    Public Sub SessaoSimples_DepoisDos2Minutos_AdicaoDeElementoECusto()
+        ' With a cost of 1 per response, and an element added (code 10) after the 2 min mark.
+        Sql("UPDATE table_cfgprog SET custoresposta_cfgprog = 1 WHERE idcfgSessao_cfgprog = 1",
+            "UPDATE table_dados SET resultado_dados = replace(resultado_dados, '15|120010|', '10|120006|15|120010|') WHERE id_dados = 1")
+        Dim a = Analisa("Simples")
+        ' The last row takes the three responses after the mark, and its cost is that of all its responses.
+        Assert.Equal({"00:01:00 6 2 6", "00:02:00 7 2 7", "TOTAL 13 4 13"}, Linhas(a, "dtgridTabela", 0, 1, 2, 5))
+    End Sub
+
+    <Fact>
     Public Sub SessaoCurta_UmaLinhaParcial()
         Dim a = Analisa("Curta")
         ' Under a minute the whole session is one partial row, up to its end.
@@ -213,6 +226,12 @@ Public Class AnaliseTests
         Dim c = Mdi().MdiChildren.Last()
         Clica(c, "btnIntervalo")
         Assert.Equal({"00:01:00 4 2 1", "00:01:30 3 1 2", "TOTAL 7 3 "}, Linhas(c, "dtgridTabela", 0, 1, 2, 7))
+    End Sub
+
+    <Fact>
+    Public Sub SessaoTipo4_ComponenteDe36Minutos()
+        Dim a = Analisa("Longa")
+        Assert.Equal("TOTAL 3 2 ", Linhas(a, "dtgridTabela", 0, 1, 2, 7).Last())
     End Sub
 
     <Fact>

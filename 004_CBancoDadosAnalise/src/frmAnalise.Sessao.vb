@@ -449,12 +449,9 @@ Partial Public Class frmAnalise
                         ElseIf objProgComp.TempoTroca > 0 Then
                             intDivisaoMinuto = objProgComp.TempoTroca
                             blnTrocaCompTempo = True
+                            Fatorar(intDivisaoMinuto * 1000)
+                            cbFatoresComp.SelectedIndex = cbFatoresComp.FindStringExact(FormataTempo(intDivisaoMinuto * 1000))
                         End If
-
-                        ' Runs for every case 4 session, even when neither switch setting is
-                        ' positive and the bin is the duration-based value.
-                        Fatorar(intDivisaoMinuto * 1000)
-                        cbFatoresComp.SelectedIndex = cbFatoresComp.FindStringExact(FormataTempo(intDivisaoMinuto * 1000))
 
                         MontaTabelaComplexo(intDivisaoMinuto, blnRespConsumacao1, blnRespConsumacao2,
                                             objProg1.CustoResposta, objProg3.CustoResposta,
@@ -590,10 +587,9 @@ Partial Public Class frmAnalise
                         ElseIf objProgComp.TempoTroca > 0 Then
                             intDivisaoMinuto = objProgComp.TempoTroca
                             blnTrocaCompTempo = True
+                            Fatorar(intDivisaoMinuto * 1000)
+                            cbFatoresComp.SelectedIndex = cbFatoresComp.FindStringExact(FormataTempo(intDivisaoMinuto * 1000))
                         End If
-
-                        Fatorar(intDivisaoMinuto * 1000)
-                        cbFatoresComp.SelectedIndex = cbFatoresComp.FindStringExact(FormataTempo(intDivisaoMinuto * 1000))
 
                         MontaTabelaComplexo(intDivisaoMinuto, blnRespConsumacao1, blnRespConsumacao2,
                                             objProg1.CustoResposta, objProg3.CustoResposta,

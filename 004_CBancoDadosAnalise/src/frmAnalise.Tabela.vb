@@ -238,6 +238,8 @@ Partial Public Class frmAnalise
                                 Else
                                     RespCons += 1
                                 End If
+                            Case 10 'adicao de elemento
+                                Respostas += 1
                             Case 13 'fim do intervalo
                                 Respostas += 1
                                 RespCons += 1
@@ -251,6 +253,7 @@ Partial Public Class frmAnalise
             ' This must run before the totals below so that they include the added counts.
             If Respostas <> 0 Then
                 dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(1).Value = (CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(1).Value) + Respostas).ToString
+                If Custo > 0 Then dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(5).Value = CStr(CInt(dtgridTabela.Rows(dtgridTabela.RowCount - 1).Cells(1).Value) * Custo)
             End If
 
             If RespCons <> 0 Then
