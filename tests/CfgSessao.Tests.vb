@@ -66,6 +66,7 @@ Public Class CfgSessaoTests
 
     <Fact>
     Public Sub SessaoTandem_TerminaPorReforcos_ComRespostaDeConsumacao()
+        Dim strLH As String = Nothing
         Configura(Sub(f)
                       Marca(f, "rbtnProgSimples")
                       Digita(f, "txtTitulo", "Tandem")
@@ -76,11 +77,17 @@ Public Class CfgSessaoTests
                       Ui.Ctl(Of ComboBox)(f, "cbProgEloIniTandem1").SelectedIndex = 0
                       Digita(f, "txtValorProgFixoELOIniTand1", "3")
                       Marca(f, "rbtnFI1")
+                      ' The limited hold typed twice, its box left each time.
+                      Marca(f, "chkbLH1")
+                      Digita(f, "txtLH1", "2")
                       Digita(f, "txtValorFixo1", "10")
+                      Digita(f, "txtLH1", "3")
                       Marca(f, "chkbTempoLimiteRespCons1")
                       Digita(f, "txtTempoLimiteRC1", "5")
                       Marca(f, "chkbCrono1", False)
+                      strLH = Ui.Ctl(Of Label)(f, "lblResLHSimples").Text
                   End Sub)
+        Assert.Equal("Limited Hold: 3", strLH)
         Assert.Equal("Tandem|0|20|2|-1", Linhas("SELECT titulo_cfgsessao, durtempo_cfgsessao, durreforco_cfgsessao, tipoprog_cfgsessao, instrucaoini_cfgsessao FROM table_cfgsessao"))
         Assert.Equal("0|3|3|True|5|False|True;1|5|10|True|5|False|True", Linhas("SELECT comp_cfgprog, programa_cfgprog, valor_cfgprog, respconsumacao_cfgprog, tempolimiterc_cfgprog, chrono_cfgprog, manteroperandum_cfgprog FROM table_cfgprog ORDER BY comp_cfgprog"))
         Dim strResumo = Resumo("Tandem")
@@ -94,6 +101,7 @@ Public Class CfgSessaoTests
 
     <Fact>
     Public Sub SessaoDoisComponentes_ListaVI_Sequencia_TrocaPorTempo_TimeOut()
+        Dim strLH As String = Nothing
         Configura(Sub(f)
                       Marca(f, "rbtnProgComp")
                       Digita(f, "txtTitulo", "Múltiplo")
@@ -102,8 +110,15 @@ Public Class CfgSessaoTests
                       Digita(f, "txtValorFixo1", "5")
                       Aba(f, "tbpgProg2")
                       Marca(f, "rbtnVI2")
+                      ' The limited hold typed twice, its box left each time.
+                      Marca(f, "chkbLH2")
+                      Digita(f, "txtLH2", "4")
+                      Aba(f, "tbpgSequenciaComp")
+                      Aba(f, "tbpgProg2")
+                      Digita(f, "txtLH2", "6")
                       Clica(f, "btnGeraListaVar2")
                       Aba(f, "tbpgSequenciaComp")
+                      strLH = Ui.Ctl(Of Label)(f, "lblResLHComp2").Text
                       Digita(f, "txtCriterioTrocaTempo", "150")
                       Clica(f, "btnCompatibilidadeTroca")
                       Clica(f, "btnAlternacaoSimples")
@@ -117,6 +132,7 @@ Public Class CfgSessaoTests
                       Clica(g, "btnCalculaProgressao")
                       Clica(g, "btnAceitar")
                   End Sub)
+        Assert.Equal("Limited Hold: 6", strLH)
         Assert.Equal("Múltiplo|10|0|3", Linhas("SELECT titulo_cfgsessao, durtempo_cfgsessao, durreforco_cfgsessao, tipoprog_cfgsessao FROM table_cfgsessao"))
         Assert.Equal("0|3|5;1|6|AvgValue|30|NumElem|5|Distribuicao|2", Linhas("SELECT comp_cfgprog, programa_cfgprog, valor_cfgprog FROM table_cfgprog ORDER BY comp_cfgprog"))
         Dim lstVI = Linhas("SELECT listavalores_cfgprog FROM table_cfgprog WHERE comp_cfgprog = 1").Split({"|"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(v) CInt(v)).ToList()

@@ -820,10 +820,6 @@ Public Class frmAtualizaBD
                     Next intI
                 End If
 
-                ' The origin configuration ID is added first and the new destination ID after the
-                ' insert, keeping the pair order.
-                lstCfgProgAdd.Add(drCfgOrigem.GetInt32(0))
-
                 ClasseCfgSessao.Experimentador = drCfgOrigem.GetInt32(1)
                 ClasseCfgSessao.Participante = intIdPDestino
                 ClasseCfgSessao.Titulo = drCfgOrigem.GetString(3)
@@ -837,6 +833,9 @@ Public Class frmAtualizaBD
                 ClasseCfgSessao.Coleta = drCfgOrigem.GetInt32(9)
                 ClasseCfgSessao.CadastroConfiguracaoSessao()
 
+                ' The origin configuration ID and the new destination ID are added together after
+                ' the insert, keeping the pair order.
+                lstCfgProgAdd.Add(drCfgOrigem.GetInt32(0))
                 lstCfgProgAdd.Add(ClasseCfgSessao.IDCfgSessao)
 
             Loop

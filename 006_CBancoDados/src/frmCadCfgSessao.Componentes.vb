@@ -697,8 +697,8 @@ Partial Public Class frmCadCfgSessao
     Private Sub chkbLH1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkbLH1.CheckedChanged
         If pnlResumoSimples.Visible Then
             lblResLHSimples.Visible = chkbLH1.Checked
-            ' The label is reset to its prefix here, and txtLH1_Validated appends the typed value
-            ' to it.
+            ' The label is reset to its prefix here, and txtLH1_Validated writes the prefix and
+            ' the typed value.
             lblResLHSimples.Text = "Limited Hold: "
         ElseIf pnlResumoComp.Visible Then
             lblResLHComp1.Visible = chkbLH1.Checked
@@ -722,14 +722,14 @@ Partial Public Class frmCadCfgSessao
     End Sub
     Private Sub txtLH1_Validated(sender As System.Object, e As System.EventArgs) Handles txtLH1.Validated
         If lblResLHSimples.Visible Then
-            lblResLHSimples.Text &= txtLH1.Text
+            lblResLHSimples.Text = "Limited Hold: " & txtLH1.Text
         ElseIf lblResLHComp1.Visible Then
-            lblResLHComp1.Text &= txtLH1.Text
+            lblResLHComp1.Text = "Limited Hold: " & txtLH1.Text
         End If
     End Sub
     Private Sub txtLH2_Validated(sender As System.Object, e As System.EventArgs) Handles txtLH2.Validated
         If lblResLHComp2.Visible Then
-            lblResLHComp2.Text &= txtLH2.Text
+            lblResLHComp2.Text = "Limited Hold: " & txtLH2.Text
         End If
     End Sub
 
